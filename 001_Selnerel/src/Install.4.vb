@@ -8,13 +8,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Install
     Inherits System.Windows.Forms.Form
 
-    <DllImport("kernel32.dll", CharSet:=CharSet.Auto)> _
-    Private Shared Function GetShortPathName( _
-     <MarshalAs(UnmanagedType.LPTStr)> ByVal lpszLongPath As String, _
-     <MarshalAs(UnmanagedType.LPTStr)> ByVal lpszShortPath As StringBuilder, _
-     ByVal cchBuffer As Integer) As Integer
-    End Function
-
     Public Sub addTachikaze()
         Try
             Dim objWMIService = CreateObject("WbemScripting.SWbemLocator").ConnectServer

@@ -372,6 +372,41 @@ Partial Public Class Install
         Return ""
     End Function
 
+    ''' <summary>
+    ''' Fills listLic from licenseMail (mode 0: a is the mail address) or licenseList (mode 1: a and b
+    ''' are the ID and password). One line a licence: 種別,ライセンスキー,適用,適用日,終了日,区分; one
+    ''' with an applied date is in use and cannot be picked.
+    ''' </summary>
+    Public Sub setList(ByVal mode As Integer, ByVal a As String, ByVal b As String)
+        Dim data As String = If(mode = 0, licenseMail(a), licenseList(a, b))
+        listLic.Rows.Clear()
+        For Each line As String In Split(data, vbCrLf)
+            Dim f() As String = Split(line, ",")
+            If f.Length >= 6 Then
+                Dim i As Integer = listLic.Rows.Add(False, f(0), f(1), f(2), f(3), f(4), f(5))
+                listLic.Rows(i).Cells(0).ReadOnly = (f(3) <> "")
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Moves the account id to the dealer parentID.</summary>
+    Public Function modifyParent(ByVal id As String, ByVal parentID As String) As String
+        Dim httpReq As HttpWebRequest = Nothing
+        Dim httpRes As HttpWebResponse = Nothing
+        Try
+            httpReq = DirectCast(WebRequest.Create("http://auth.example/app/modifyParent.php?" + Uri.EscapeUriString("id=" & id & "&parent=" & parentID)), HttpWebRequest)
+            httpReq.Timeout = 600000
+            If Installer.proxy = False Then
+                'プロキシを介さない
+                httpReq.Proxy = Nothing
+            End If
+            httpRes = DirectCast(httpReq.GetResponse(), HttpWebResponse)
+            Return Trim(Common.getContents(httpRes.GetResponseStream()))
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
     Public Function getMailAddress(ByVal id As String) As String
         Dim data As String = ""
         Dim httpReq As HttpWebRequest = Nothing

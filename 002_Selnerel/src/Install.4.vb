@@ -291,6 +291,11 @@ Partial Public Class Install
         End If
     End Sub
 
+    ''' <summary>A coupon that is not six digits carries the user ID itself: its letters and digits.</summary>
+    Public Function getDecodeCoupon(ByVal code As String) As String
+        Return Common.getLetterOrDigit(code)
+    End Function
+
     Private Sub backCoupon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backCoupon.Click
         TabControl1.SelectedTab = TabPageB
         ProgressBar1.Value = 30

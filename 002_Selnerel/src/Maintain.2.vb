@@ -3,8 +3,27 @@ Partial Class Maintain
 
     Dim key As Object
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Repair_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' 「ファイル修復」: fetches the program's files again into the install folder, as the installer
+    ''' does, and remakes the brand's shortcuts and Uninstall values.
+    ''' </summary>
+    Private Sub Repair_Click(sender As Object, e As EventArgs) Handles Repair.Click
+        Try
+            Installer.installPath = Common.isInstalled(False, False)
+            killProcessByName("Selnerel")
+            killProcessByName("Tachikaze")
+            For Each name As String In New String() {"Selnerel.exe", "Selnerel.dll", "Tachikaze.exe", "startup.conf", "software.dll", "Backup.exe", "repair.exe"}
+                Common.updateFile(Installer.installPath, name)
+            Next
+            makeShortCut(Installer.makeParent)
+            MsgBox("ファイル修復が完了しました")
+        Catch ex As Exception
+            MsgBox("ファイル修復に失敗しました" & vbCrLf & ex.Message)
+        End Try
     End Sub
 
     Public Function checkKey(ByVal key As String) As String
@@ -15,7 +34,7 @@ Partial Class Maintain
         Return tmp
     End Function
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim oem = Common.isOEM(True, True)
         If oem = "9" Or oem = "13" Then '解約後利用不可もしくは期間満了
             MsgBox("アンインストールを実行する前に販売店へ解約申請を行ってください")

@@ -25,6 +25,15 @@ Public Class Form4
     ' ウィンドウイベント
     '----------------------------------------------------
 
+    '==== 左クリックされたとき
+    Private Sub Button1_MouseDown(ByVal sender As Object, _
+                                  ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            IsDragging = True
+            DiffPoint = New Point(e.X, e.Y)
+        End If
+    End Sub
+
     '==== クリック状態が解除されたとき
     Private Sub Button1_MouseUp(ByVal sender As Object, _
                                 ByVal e As System.Windows.Forms.MouseEventArgs) _
@@ -114,7 +123,7 @@ Public Class Form4
                         p2.Kill()
                     End If
 
-                Catch ex As ComponentModel.Win32Exception
+                Catch ex As System.ComponentModel.Win32Exception
 
                 End Try
 
