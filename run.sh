@@ -45,7 +45,7 @@ case $what in
     export MONO_REGISTRY_PATH=$SCRATCH/registry HOME=$SCRATCH/home
     mkdir -p "$HOME/Desktop"
     cd tests/Selnerel.Tests/bin/Debug/net48
-    gui mono "$RUNNER" Selnerel.Tests.dll -noshadow -parallel none -xml "$ROOT/build/results.xml" "$@" || status=$?
+    gui mono "$RUNNER" Selnerel.Tests.exe -noshadow -parallel none -xml "$ROOT/build/results.xml" "$@" || status=$?
     python3 - "$ROOT/build/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
 a = ET.parse(sys.argv[1]).getroot().find('assembly')

@@ -20,8 +20,9 @@ Public Class Dialogs
 
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Console.WriteLine(Messages.Last())
                 f.DialogResult = Answer
             End If
         Next
@@ -29,8 +30,20 @@ Public Class Dialogs
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Timer.Stop()
+        Application.DoEvents() ' takes the quit message that Application.Exit leaves
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
     End Sub
+
+    ''' <summary>Runs Program.Main with args in a child process and gives what it printed.</summary>
+    Public Shared Function RunChild(ParamArray args As String()) As String
+        Dim start As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Process = Process.Start(start)
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return output
+        End Using
+    End Function
 End Class
