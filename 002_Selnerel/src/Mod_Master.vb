@@ -137,7 +137,7 @@ Module Mod_Master
 				bk = Split(bkfile, vbCrLf)
 			End If
 			Dim lineArr() As String = Split(master, vbCrLf)
-			For i As Integer = 1 To lineArr.Length - 1
+			For i As Integer = 0 To lineArr.Length - 1
 				If lineArr(i) <> "" Then
 
 					'それぞれの行を定義

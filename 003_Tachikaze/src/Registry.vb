@@ -16,6 +16,15 @@ Public Module Registry
         Throw New ArgumentException("不明なハイブ: " & area)
     End Function
 
+    ''' <summary>The key, or Nothing when it is missing or its path cannot be opened.</summary>
+    Private Function Open(ByVal area As String, ByVal path As String, Optional ByVal writable As Boolean = False) As Microsoft.Win32.RegistryKey
+        Try
+            Return Hive(area).OpenSubKey(path, writable)
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
     ''' <summary>Creates the key when missing. REG_DWORD/REG_QWORD take decimal text, REG_BINARY hex pairs.</summary>
     Public Sub WriteKey(ByVal area As String, ByVal path As String, ByVal name As String, ByVal type As String, ByVal value As String)
         Using key As Microsoft.Win32.RegistryKey = Hive(area).CreateSubKey(path)
@@ -38,7 +47,7 @@ Public Module Registry
 
     ''' <summary>"N/F" when the key or value is missing; "N/V" when the key has no default value.</summary>
     Public Function ReadKey(ByVal area As String, ByVal path As String, ByVal name As String) As String
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path)
             If key Is Nothing Then Return "N/F"
             Dim value As Object = key.GetValue(name, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames)
             If value Is Nothing Then Return If(name = "", "N/V", "N/F")
@@ -50,7 +59,7 @@ Public Module Registry
 
     ''' <summary>The value's type name, e.g. "REG_SZ"; "N/F" when the key or value is missing.</summary>
     Public Function ReadType(ByVal area As String, ByVal path As String, ByVal name As String) As String
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path)
             If key Is Nothing OrElse key.GetValue(name) Is Nothing Then Return "N/F"
             Select Case key.GetValueKind(name)
                 Case Microsoft.Win32.RegistryValueKind.DWord : Return "REG_DWORD"
@@ -65,20 +74,20 @@ Public Module Registry
 
     ''' <summary>Deletes the subkey name of path with everything under it.</summary>
     Public Sub DeleteKey(ByVal area As String, ByVal path As String, ByVal name As String)
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path, True)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path, True)
             key.DeleteSubKeyTree(name)
         End Using
     End Sub
 
     Public Sub DeleteValue(ByVal area As String, ByVal path As String, ByVal name As String)
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path, True)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path, True)
             key.DeleteValue(name)
         End Using
     End Sub
 
     ''' <summary>Nothing when the key is missing.</summary>
     Public Function GetSubKeyNames(ByVal area As String, ByVal path As String) As String()
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path)
             If key Is Nothing Then Return Nothing
             Return key.GetSubKeyNames()
         End Using
@@ -86,7 +95,7 @@ Public Module Registry
 
     ''' <summary>Nothing when the key is missing.</summary>
     Public Function GetSubValueNames(ByVal area As String, ByVal path As String) As String()
-        Using key As Microsoft.Win32.RegistryKey = Hive(area).OpenSubKey(path)
+        Using key As Microsoft.Win32.RegistryKey = Open(area, path)
             If key Is Nothing Then Return Nothing
             Return key.GetValueNames()
         End Using

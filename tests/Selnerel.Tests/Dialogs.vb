@@ -36,10 +36,20 @@ Public Class Dialogs
         Next
     End Sub
 
-    ''' <summary>Runs Program.Main with args in a child process and gives what it printed.</summary>
-    Public Shared Function RunChild(ParamArray args As String()) As String
-        Dim start As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
+    ''' <summary>
+    ''' Runs Program.Main with args in a child process and gives what it printed; with dir, from a
+    ''' copy of this program in dir, dir being its working folder.
+    ''' </summary>
+    Public Shared Function RunChild(dir As String, ParamArray args As String()) As String
+        Dim exe As String = Assembly.GetExecutingAssembly().Location
+        If dir IsNot Nothing Then
+            For Each f As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(exe))
+                IO.File.Copy(f, IO.Path.Combine(dir, IO.Path.GetFileName(f)), True)
+            Next
+            exe = IO.Path.Combine(dir, IO.Path.GetFileName(exe))
+        End If
+        Dim start As New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = If(dir, Environment.CurrentDirectory)}
         Using p As Process = Process.Start(start)
             Dim output As String = p.StandardOutput.ReadToEnd()
             p.WaitForExit()

@@ -6,17 +6,7 @@ Imports Reg = Selnerel.Registry
 
 ''' <summary>What Installer does behind the licence check, with the answers the server would give.</summary>
 Public Class InstallerTests
-    Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-    Private Const Shell As String = "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders"
-    Private Const Uninstall As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\Selnerel"
-
-    Public Sub New()
-        Directory.CreateDirectory(Dir)
-        Reg.WriteKey("HKEY_LOCAL_MACHINE", Shell, "Common Programs", "REG_SZ", Dir & "/Programs")
-        Reg.WriteKey("HKEY_LOCAL_MACHINE", Shell, "Common Startup", "REG_SZ", Dir & "/Startup")
-        Directory.CreateDirectory(Dir & "/Startup")
-    End Sub
+    Inherits Scratch
 
     <Fact>
     Public Sub AutomaticProductGetsRefusal()
@@ -88,7 +78,7 @@ Public Class InstallerTests
 
     <Fact>
     Public Sub AutoInstallWithLicenceInstallsUpToTheTaskScheduler()
-        Dim said As String = Dialogs.RunChild("autoInstall", Dir, "LIC-1")
+        Dim said As String = Dialogs.RunChild(Nothing, "autoInstall", Dir, "LIC-1")
         Assert.Equal(Dir, Reg.ReadKey("HKEY_LOCAL_MACHINE", "Software\Selnerel\Selnerel", "Path"))
         Assert.True(New FileInfo(Dir & "/Tachikaze.exe").Length > 0)
         Assert.Contains("TargetPath=" & Dir & "\Selnerel.exe", File.ReadAllText(Desktop & "/SELNEREL-TUNE.lnk"))
