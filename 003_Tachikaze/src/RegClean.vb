@@ -321,7 +321,8 @@ Module RegClean
             If tmpValue = "N/V" Then
                 Dim t As String = Registry.ReadType(area, path, "")
                 If t <> "REG_BINARY" And file.indexof(area + "###" + path) = -1 Then
-                    file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpValue + vbNewLine
+                    ' The key's parent and its name, so that delete removes the key itself.
+                    file = file + type + "###" + t + "###" + area + "###" + path.Substring(0, path.LastIndexOf("\")) + "###" + path.Substring(path.LastIndexOf("\") + 1) + "###" + tmpValue + vbNewLine
                 End If
             End If
 
