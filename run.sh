@@ -3,6 +3,7 @@
 #   ./run.sh test        runs all tests
 #   ./run.sh selnerel    starts the installer (Selnerel)
 #   ./run.sh tachikaze   starts the resident helper (Tachikaze)
+#   ./run.sh dialogs     starts the example that opens the start-up and custom-tuning dialogs
 # Needs Mono and Xvfb (see .ci/run). The licence stand-in (stubs/LicenseServer) is started on
 # port 80 and the code's host names are pointed at this machine by lines in /etc/hosts.
 # Extra arguments are passed on to the program (to the test runner for "test").
@@ -35,7 +36,15 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; then
   for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null && break; sleep 0.2; done
 fi
 
-gui() { if [ -n "$DISPLAY" ]; then "$@"; else xvfb-run -a "$@"; fi; }
+# Without a display, a screen of Xvfb's of its own, ended with the command.
+gui() {
+  [ -n "$DISPLAY" ] && { "$@"; return; }
+  local n=90; while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
+  Xvfb :$n -screen 0 1024x768x24 -nolisten tcp >/dev/null 2>&1 & local xvfb=$!
+  for i in $(seq 100); do [ -e /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
+  local rc=0; DISPLAY=:$n "$@" || rc=$?
+  kill $xvfb; return $rc
+}
 case $what in
   test)
     dotnet build -v q -nologo tests/Selnerel.Tests/Selnerel.Tests.vbproj >/tmp/test-build.log || { cat /tmp/test-build.log; exit 1; }
@@ -54,4 +63,7 @@ PY
     exit ${status:-0} ;;
   selnerel) gui mono "$BIN/Installer.exe" "$@" ;;
   tachikaze) gui mono "$BIN/Tachikaze.exe" "$@" ;;
+  dialogs)
+    dotnet build -v q -nologo examples/TuneDialogs/TuneDialogs.vbproj >/tmp/example-build.log || { cat /tmp/example-build.log; exit 1; }
+    gui mono examples/TuneDialogs/bin/Debug/net48/TuneDialogs.exe "$@" ;;
 esac

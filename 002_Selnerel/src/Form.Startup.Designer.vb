@@ -190,7 +190,7 @@ Partial Class Form_Startup
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Red
         DataGridViewCellStyle3.NullValue = False
         Me.Recommend.DefaultCellStyle = DataGridViewCellStyle3
-        Me.Recommend.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Recommend.FlatStyle = System.Windows.Forms.FlatStyle.Flat ' Mono's check box cells take no Popup style
         Me.Recommend.HeaderText = "推奨設定"
         Me.Recommend.MinimumWidth = 45
         Me.Recommend.Name = "Recommend"

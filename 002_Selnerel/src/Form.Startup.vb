@@ -57,8 +57,9 @@ Public Class Form_Startup
                     comandname = comandname.Substring(1, 1)
                 End If
                 ' Entries whose target lies under the system folder are never listed.
-                ' windowsFolder was lowercased, so this comparison ignores case.
-                If path2.ToLower.IndexOf(windowsFolder) >= 0 Then Continue For
+                ' windowsFolder was lowercased, so this comparison ignores case. Where there is no
+                ' system folder (Mono), nothing lies under it.
+                If windowsFolder <> "" And path2.ToLower.IndexOf(windowsFolder) >= 0 Then Continue For
 
                 'Row作成
                 Dim column As New DataGridViewRow
@@ -310,7 +311,7 @@ Public Class Form_Startup
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "command", "REG_SZ", path)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
-                                      "hkey", "HKLM", path)
+                                      "hkey", "REG_SZ", "HKLM")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "inimapping", "REG_SZ", "0")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
@@ -323,7 +324,7 @@ Public Class Form_Startup
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "command", "REG_SZ", path)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
-                                      "hkey", "HKCU", path)
+                                      "hkey", "REG_SZ", "HKCU")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "inimapping", "REG_SZ", "0")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _

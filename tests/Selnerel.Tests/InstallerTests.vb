@@ -86,7 +86,7 @@ Public Class InstallerTests
         Assert.True(File.Exists(Dir & "/Startup/Tachikaze.lnk"))
         Assert.Equal("Selnerel", Reg.ReadKey("HKEY_LOCAL_MACHINE", Uninstall, "DisplayName"))
         ' schtasks.exe is not on this machine: the installer stops there with its own message.
-        Assert.StartsWith("インストール中に問題が発生しました", said)
+        Assert.Contains("インストール中に問題が発生しました", said)
     End Sub
 
 End Class

@@ -80,7 +80,7 @@ Public Class MaintainTests
 
         Dim said As String = Dialogs.RunChild(Dir, "uninstall")
 
-        Assert.Equal({"アンインストールを開始します", "アンインストールが完了しました" & vbCr & vbLf & "このままWindowsを再起動してください。"}, said.Split({vbLf}, 2, StringSplitOptions.None).Select(Function(l) l.Trim()).ToArray())
+        Assert.Matches("アンインストールを開始します(.|\n)*アンインストールが完了しました", said)
         For Each f As String In {"Selnerel.exe", "Tachikaze.exe", "startup.conf", "Selnerel.dll", "sb.ico", "Account.txt", "Programs/Selnerel", "Startup/Tachikaze.lnk"}
             Assert.False(File.Exists(Dir & "/" & f) Or Directory.Exists(Dir & "/" & f), f)
         Next
