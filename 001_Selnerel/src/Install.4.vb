@@ -74,7 +74,7 @@ Partial Public Class Install
         Return shortPath.ToString()
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             Dim programdir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Selnerel"
 
@@ -222,7 +222,7 @@ Partial Public Class Install
         Return ret
     End Function
 
-    Private Sub ParentBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ParentBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboParentName.SelectedIndexChanged
         ComboParentID.SelectedIndex = ComboParentName.SelectedIndex
     End Sub
 End Class

@@ -291,6 +291,114 @@ Partial Public Class Install
         End If
     End Sub
 
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        '連絡先ページを開いたら購入時登録に合わせる
+        checkParent()
+    End Sub
+
+    Private Sub backBB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backBB.Click
+        TabControl1.SelectedTab = TabPageB
+        ProgressBar1.Value = 30
+    End Sub
+
+    Private Sub nextBB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextBB.Click
+        'ユーザーIDとパスワードを確認し、ライセンス一覧へ
+        If checkPassword(IDBox.Text, PassBox.Text) <> "" Then
+            setList(1, IDBox.Text, PassBox.Text)
+            UserID.Text = IDBox.Text
+            MailAddress.Text = getMailAddress(IDBox.Text)
+            TabControl1.SelectedTab = TabPageList
+            ProgressBar1.Value = 50
+        Else
+            MsgBox("有効なライセンスが見つかりません")
+        End If
+    End Sub
+
+    Private Sub backList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backList.Click
+        If RadioBB.Checked Then
+            TabControl1.SelectedTab = TabPageBB
+        ElseIf RadioAA.Checked Then
+            TabControl1.SelectedTab = TabPageAA
+        Else
+            TabControl1.SelectedTab = TabPageAB
+        End If
+        ProgressBar1.Value = 40
+    End Sub
+
+    Private Sub nextList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextList.Click
+        '一覧で選んだライセンスを使う
+        If lic.Text = "" Then
+            MsgBox("有効なライセンスが見つかりません")
+            Exit Sub
+        End If
+        License.Text = lic.Text
+        If MailAddress.Text = "" Or ParentID.Text <> "" Then
+            TabControl1.SelectedTab = TabPageMail
+            ProgressBar1.Value = 60
+        Else
+            TabControl1.SelectedTab = TabPagePC
+            ProgressBar1.Value = 70
+        End If
+    End Sub
+
+    Private Sub backMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backMail.Click
+        If RadioBA.Checked Then
+            TabControl1.SelectedTab = TabPageBA
+        ElseIf RadioCoupon.Checked Then
+            TabControl1.SelectedTab = TabPageCoupon
+        Else
+            TabControl1.SelectedTab = TabPageList
+        End If
+        ProgressBar1.Value = 50
+    End Sub
+
+    Private Sub nextMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextMail.Click
+        '連絡先の確認
+        If Mail.Text = "" Then
+            MsgBox("メールアドレスを入力してください")
+        ElseIf Not Regex.IsMatch(Mail.Text, "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$", RegexOptions.IgnoreCase) Then
+            MsgBox("メールアドレスが不正です。正しく入力してください")
+        ElseIf Mail.Text <> MailConfirm.Text Then
+            MsgBox("メールアドレスが一致しません")
+        ElseIf TelNum1.Visible And TelNum1.Text = "" Then
+            MsgBox("電話番号を入力してください")
+        Else
+            MailAddress.Text = Mail.Text
+            Tel.Text = TelNum1.Text & TelNum2.Text & TelNum3.Text
+            ComName.Text = CName.Text
+            IFName.Text = FName.Text
+            TabControl1.SelectedTab = TabPagePC
+            ProgressBar1.Value = 70
+        End If
+    End Sub
+
+    Private Sub backPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backPC.Click
+        TabControl1.SelectedTab = TabPageMail
+        ProgressBar1.Value = 60
+    End Sub
+
+    Private Sub nextPC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextPC.Click
+        Description.Text = Desc.Text
+        TabControl1.SelectedTab = TabPagePath
+        ProgressBar1.Value = 80
+    End Sub
+
+    Private Sub backPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backPath.Click
+        TabControl1.SelectedTab = TabPagePC
+        ProgressBar1.Value = 70
+    End Sub
+
+    Private Sub nextPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextPath.Click
+        InstPath.Text = Path.Text
+        TabControl1.SelectedTab = TabPageInstall
+        ProgressBar1.Value = 90
+    End Sub
+
+    Private Sub backInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backInstall.Click
+        TabControl1.SelectedTab = TabPagePath
+        ProgressBar1.Value = 80
+    End Sub
+
     ''' <summary>A coupon that is not six digits carries the user ID itself: its letters and digits.</summary>
     Public Function getDecodeCoupon(ByVal code As String) As String
         Return Common.getLetterOrDigit(code)
