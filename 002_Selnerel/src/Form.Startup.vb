@@ -64,7 +64,7 @@ Public Class Form_Startup
                 'Row作成
                 Dim column As New DataGridViewRow
                 column.CreateCells(StartUpList)
-                column.Cells(0).Value = itemList(3)
+                column.Cells(0).Value = CBool(itemList(3))
 
                 Dim versionInfo As System.Diagnostics.FileVersionInfo = _
                     System.Diagnostics.FileVersionInfo. _

@@ -46,7 +46,7 @@ Public Class Installer
         Dim fileName As String = Assembly.GetExecutingAssembly.Location
 
         Try
-            fileName = fileName.Substring(fileName.LastIndexOf("\") + 10)
+            fileName = fileName.Substring(fileName.LastIndexOfAny({"\"c, "/"c}) + 10)
             Dim l As Integer = fileName.LastIndexOf(".")
             Dim k As Integer = fileName.LastIndexOf(" ")
             If k > 0 And l > k Then l = k

@@ -72,10 +72,10 @@ Public Module Registry
         End Using
     End Function
 
-    ''' <summary>Deletes the subkey name of path with everything under it.</summary>
+    ''' <summary>Deletes the subkey name of path; throws when it still has subkeys.</summary>
     Public Sub DeleteKey(ByVal area As String, ByVal path As String, ByVal name As String)
         Using key As Microsoft.Win32.RegistryKey = Open(area, path, True)
-            key.DeleteSubKeyTree(name)
+            key.DeleteSubKey(name)
         End Using
     End Sub
 

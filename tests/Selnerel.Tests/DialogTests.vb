@@ -40,8 +40,30 @@ Public Class DialogTests
         Return If(found Is Nothing, "N/F", Reg.ReadKey(hive, Run, found))
     End Function
 
-    Private Sub Apply(name As String, enabled As Boolean)
-        Row(name).Cells(0).Value = enabled
+    ''' <summary>Whether the grid draws the entry's 有効無効 box ticked: a tick darkens the box's middle.</summary>
+    Private Function Ticked(name As String) As Boolean
+        Dim grid = Forms.Forms.Form_Startup.StartUpList
+        Dim box = grid.GetCellDisplayRectangle(0, Row(name).Index, False)
+        Using shot As New Bitmap(grid.Width, grid.Height)
+            grid.DrawToBitmap(shot, New Rectangle(Point.Empty, grid.Size))
+            Dim dark As Integer = 0
+            For x As Integer = box.X + box.Width \ 2 - 3 To box.X + box.Width \ 2 + 3
+                For y As Integer = box.Y + box.Height \ 2 - 3 To box.Y + box.Height \ 2 + 3
+                    If shot.GetPixel(x, y).GetBrightness() < 0.5 Then dark += 1
+                Next
+            Next
+            Return dark > 5
+        End Using
+    End Function
+
+    ''' <summary>One click on the entry's 有効無効 box, as the mouse gives it to the grid, then 適用.</summary>
+    Private Sub Apply(name As String)
+        Dim grid = Forms.Forms.Form_Startup.StartUpList
+        Dim box = grid.GetCellDisplayRectangle(0, Row(name).Index, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each handler As String In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {click})
+        Next
         Forms.Forms.Form_Startup.StartFix2.PerformClick()
     End Sub
 
@@ -60,19 +82,19 @@ Public Class DialogTests
     Public Sub UntickingParksAnEntryAndTickingBringsItBack()
         Forms.Forms.Form_Startup.setStartUpList()
         Forms.Forms.Form_Startup.Show()
-        Apply("iTunesHelper", False)
-        Apply("MyTool", False)
+        Apply("iTunesHelper")
+        Apply("MyTool")
         Assert.Equal("N/F", RunValue("HKEY_LOCAL_MACHINE", "iTunesHelper"))
         Assert.Equal("N/F", RunValue("HKEY_CURRENT_USER", "MyTool"))
         Assert.Equal("HKLM", Reg.ReadKey("HKEY_LOCAL_MACHINE", Parked & "\iTunesHelper", "hkey"))
-        Assert.Equal("False", Row("iTunesHelper").Cells(0).Value)
+        Assert.False(Ticked("iTunesHelper"))
 
-        Apply("iTunesHelper", True)
-        Apply("MyTool", True)
+        Apply("iTunesHelper")
+        Apply("MyTool")
         Assert.Equal(Dir & "\iTunesHelper.exe", RunValue("HKEY_LOCAL_MACHINE", "iTunesHelper"))
         Assert.Equal(Dir & "\MyTool.exe", RunValue("HKEY_CURRENT_USER", "MyTool"))
         Assert.Null(Reg.GetSubKeyNames("HKEY_LOCAL_MACHINE", Parked & "\iTunesHelper"))
-        Assert.Equal("True", Row("iTunesHelper").Cells(0).Value)
+        Assert.True(Ticked("iTunesHelper"))
         Forms.Forms.Form_Startup = Nothing
     End Sub
 

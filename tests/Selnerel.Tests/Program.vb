@@ -6,6 +6,13 @@ Imports Forms = Selnerel.My.MyProject
 ''' </summary>
 Module Program
     Sub Main(args As String())
+        ' start NEWPATH: the program's start from its copy, Installer.exe renamed to NEWPATH.
+        If args(0) = "start" Then IO.File.Move(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Installer.exe"), args(1))
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(s, e) If(args(0) = "start" And e.Name.StartsWith("Installer,"), Reflection.Assembly.LoadFrom(args(1)), Nothing)
+        Run(args)
+    End Sub
+
+    Private Sub Run(args As String())
         Using New Dialogs()
             Select Case args(0)
                 Case "autoInstall" ' installPath, answer of the licence server
@@ -14,6 +21,12 @@ Module Program
                 Case "uninstall" ' Maintain's uninstall button, run from the install folder
                     Forms.Forms.Maintain.Show()
                     Forms.Forms.Maintain.Button3.PerformClick()
+                Case "start"
+                    Try
+                        Forms.Forms.Installer.Show()
+                    Catch ex As ObjectDisposedException ' Application.Exit while loading
+                    End Try
+                    Console.WriteLine("wizard shown: " & Forms.Forms.Install.Visible)
             End Select
         End Using
     End Sub

@@ -13,7 +13,10 @@ Public Class RegistryTests
         Assert.Equal("松風", Reg.ReadKey("HKEY_CURRENT_USER", Key & "\A\B", "Name"))
         Assert.Equal("REG_SZ", Reg.ReadType("HKEY_CURRENT_USER", Key & "\A\B", "Name"))
         Assert.Equal("B", Reg.GetSubKeyNames("HKEY_CURRENT_USER", Key & "\A").Single(), ignoreCase:=True)
+        Assert.Throws(Of InvalidOperationException)(Sub() Reg.DeleteKey("HKEY_CURRENT_USER", Key, "A")) ' removes one key, never a tree
+        Reg.DeleteKey("HKEY_CURRENT_USER", Key & "\A", "B")
         Reg.DeleteKey("HKEY_CURRENT_USER", Key, "A")
+        Assert.Null(Reg.GetSubKeyNames("HKEY_CURRENT_USER", Key & "\A"))
     End Sub
 
     <Fact>

@@ -13,4 +13,13 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExeNamedForAProductStartsItsAutomaticInstall()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        Dim said As String = Dialogs.RunChild(dir, "start", dir & "/InstallerGOM.exe")
+        Assert.Contains("インストール中にエラーが発生しました", said)
+        Assert.DoesNotContain("wizard shown: True", said)
+    End Sub
+
 End Class

@@ -20,6 +20,7 @@ Public Class TachikazeTests
         Reg.WriteKey("HKEY_USERS", Apps, "", "REG_SZ", "Apps")
         Reg.WriteKey("HKEY_USERS", Apps & "\Named", "", "REG_SZ", "Named")
         Reg.WriteKey("HKEY_USERS", Apps & "\Empty\.Default", "", "REG_SZ", "x")
+        Microsoft.Win32.Registry.Users.CreateSubKey(Apps & "\OldApp").Close()
     End Sub
 
     Private Function Report() As String
@@ -33,7 +34,8 @@ Public Class TachikazeTests
         Assert.Contains("B###REG_SZ###HKEY_LOCAL_MACHINE###" & AppPaths & "\gone.exe###Path###", Report())
         Assert.Equal("N/F", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path"))
         Assert.Equal(Dir, Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path"))
-        Assert.Null(Reg.GetSubKeyNames("HKEY_USERS", Apps & "\Empty"))
+        Assert.Null(Reg.GetSubKeyNames("HKEY_USERS", Apps & "\OldApp"))
+        Assert.Equal("x", Reg.ReadKey("HKEY_USERS", Apps & "\Empty\.Default", "")) ' flagged, but not empty
         Assert.Equal("Named", Reg.ReadKey("HKEY_USERS", Apps & "\Named", ""))
     End Sub
 
