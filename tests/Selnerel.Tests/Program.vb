@@ -7,8 +7,10 @@ Imports Forms = Selnerel.My.MyProject
 Module Program
     Sub Main(args As String())
         ' start NEWPATH: the program's start from its copy, Installer.exe renamed to NEWPATH.
-        If args(0) = "start" Then IO.File.Move(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Installer.exe"), args(1))
-        AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(s, e) If(args(0) = "start" And e.Name.StartsWith("Installer,"), Reflection.Assembly.LoadFrom(args(1)), Nothing)
+        If args(0) = "start" Then
+            IO.File.Move(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Installer.exe"), args(1))
+            AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(s, e) If(e.Name.StartsWith("Installer,"), Reflection.Assembly.LoadFrom(args(1)), Nothing)
+        End If
         Run(args)
     End Sub
 

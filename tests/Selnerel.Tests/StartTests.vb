@@ -2,6 +2,7 @@ Imports Xunit
 Imports Forms = Selnerel.My.MyProject
 
 Public Class StartTests
+    Inherits Scratch
 
     <Fact>
     Public Sub StartShowsWizardWhenServerRefuses()
@@ -15,9 +16,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ExeNamedForAProductStartsItsAutomaticInstall()
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        IO.Directory.CreateDirectory(dir)
-        Dim said As String = Dialogs.RunChild(dir, "start", dir & "/InstallerGOM.exe")
+        Dim said As String = Dialogs.RunChild(Dir, "start", Dir & "/InstallerGOM.exe")
         Assert.Contains("インストール中にエラーが発生しました", said)
         Assert.DoesNotContain("wizard shown: True", said)
     End Sub
