@@ -168,6 +168,7 @@ Partial Public Class Install
 
                     Dim common_startup As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Startup")
                     Dim shortcut3 = shellApp.CreateShortcut(common_startup + "\Tachikaze.lnk")
+                    shortcut3.TargetPath = (programdir + "\Tachikaze.exe")
                     shortcut3.WorkingDirectory = (programdir)
                     shortcut3.Save()
 
@@ -178,6 +179,8 @@ Partial Public Class Install
                     ProgressBar1.Value = 99
                 Catch ex As Exception
                     MsgBox("インストール中に問題が発生しました" + vbCrLf + ex.Message)
+                    Close()
+                    Return
                 End Try
                 Cursor = Cursors.Default
                 Try
@@ -208,7 +211,7 @@ Partial Public Class Install
         Dim req As HttpWebRequest = Nothing
         Dim res As HttpWebResponse = Nothing
         Try
-            req = DirectCast(WebRequest.Create("http://app-server.example/app/getPassword.php?id=" & id), HttpWebRequest)
+            req = DirectCast(WebRequest.Create("https://app-server.example/app/getPassword.php?id=" & Uri.EscapeDataString(id)), HttpWebRequest)
             req.Timeout = 600000
             If Not Installer.proxy Then
                 req.Proxy = Nothing
