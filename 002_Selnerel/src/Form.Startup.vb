@@ -4,7 +4,7 @@ Public Class Form_Startup
 
         Dim iconImage As System.Drawing.Icon = Nothing
         Dim allStartupConf As String = ""
-        Dim startupConf As String() = Nothing
+        Dim startupConf As String() = {""}
         '無効にしたスタートアップのリストを取得
         If IO.File.Exists(My.Forms.Installer.installPath + "\startup.conf") Then
             allStartupConf = Common.DecryptString(Common.loadFile(My.Forms.Installer.installPath, "startup.conf"), "DECRYPTION_KEY_PLACEHOLDER")
@@ -156,7 +156,7 @@ Public Class Form_Startup
             Dim startupFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.Startup)
             Dim startupFiles As String() = System.IO.Directory.GetFiles(startupFolder, "*")
             Dim startupFilesAllUsers As String() = _
-                      System.IO.Directory.GetFiles(startupFolder.Replace(Environment.UserName, "All Users"), "*")
+                      System.IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup), "*")
 
             Dim files(startupFiles.Length + startupFilesAllUsers.Length - 1) As String
             Array.Copy(startupFiles, files, startupFiles.Length)
@@ -168,9 +168,12 @@ Public Class Form_Startup
                 If file.IndexOf(".lnk") > 0 Then
                     Dim objShortcut = objShell.CreateShortcut(file)
                     value = objShortcut.TargetPath
-                    Dim versionInfo As System.Diagnostics.FileVersionInfo = _
-                        System.Diagnostics.FileVersionInfo. _
-                        GetVersionInfo(value)
+                    Try
+                        Dim versionInfo As System.Diagnostics.FileVersionInfo = _
+                            System.Diagnostics.FileVersionInfo. _
+                            GetVersionInfo(value)
+                    Catch ex As Exception
+                    End Try
                     info += flag + "," + file + "," + value + ",True" + vbCrLf
                 End If
             Next
@@ -286,7 +289,6 @@ Public Class Form_Startup
         Try
             Select Case type
                 Case "S"
-                    If IO.File.Exists(disc) Then IO.File.Delete(disc)
                     ' Same "^" encoding of the shortcut path used as the key name.
                     Dim discTmp As String = disc.Replace("\", "^")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupfolder\" + discTmp, _
@@ -303,6 +305,8 @@ Public Class Form_Startup
                                       "location", "REG_SZ", "Startup")
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupfolder\" + discTmp, _
                                       "path", "REG_SZ", "SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+                    ' The shortcut goes only once its record is saved.
+                    If IO.File.Exists(disc) Then IO.File.Delete(disc)
 
                 Case "L"
                     Registry.DeleteValue("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Run", disc)
@@ -320,7 +324,6 @@ Public Class Form_Startup
                                       "key", "REG_SZ", "SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
 
                 Case "C"
-                    Registry.DeleteValue("HKEY_CURRENT_USER", "Software\Microsoft\Windows\CurrentVersion\Run", disc)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "command", "REG_SZ", path)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
@@ -331,6 +334,8 @@ Public Class Form_Startup
                                       "item", "REG_SZ", disc)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "key", "REG_SZ", "SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+                    ' The Run value goes only once its record is saved.
+                    Registry.DeleteValue("HKEY_CURRENT_USER", "Software\Microsoft\Windows\CurrentVersion\Run", disc)
             End Select
 
         Catch ex As Exception

@@ -640,7 +640,7 @@ Partial Public Class Install
                         sc = wsh.CreateShortcut(lnkPath & "\SELNEREL-TUNE.lnk")
                         Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Selnerel\Selnerel", "OEM", "REG_DWORD", "0")
                         If UserID.Text = "8hvhmbny" Or UserID.Text = "gbfijhn" Or UserID.Text = "3zdhyues" Then
-                            sc.TargetPath = Path + "\SelnerelVision.exe"
+                            sc.TargetPath = Path + "\SelnerelVision.vbe"
                             ' The ",0" suffix selects icon index 0 inside the executable, so no
                             ' separate .ico file is needed for this shortcut.
                             sc.IconLocation = Path + "\Selnerel.exe,0"
@@ -691,10 +691,12 @@ Partial Public Class Install
                     ProgressBar1.Value = 99
                 Catch ex As Exception
                     MsgBox("インストール中に問題が発生しました" & vbCrLf & ex.Message)
+                    Me.Close()
+                    Return
                 End Try
                 Me.Cursor = Cursors.Default
-                ' This block runs after both success and a caught failure above. If Selnerel.exe
-                ' cannot be started, the error is shown and the form still closes.
+                ' This block runs only after success above. If Selnerel.exe cannot be started, the
+                ' error is shown and the form still closes.
                 Try
                     ProgressBar1.Value = 100
                     MsgBox("インストールが完了しました")

@@ -355,6 +355,7 @@ Public Class Installer
                     Dim rst As MsgBoxResult = MsgBox("AVApplicationが動かなくなるケースが報告されています。" & vbCrLf & "インストールを続行しますか？", MsgBoxStyle.OkCancel)
                     If rst = MsgBoxResult.No Or rst = MsgBoxResult.Cancel Then
                         Application.Exit()
+                        Return
                     End If
                 End If
             ElseIf productID = "ガーディアン" Then
@@ -1222,6 +1223,7 @@ Public Class Installer
 
                 Dim deskPath3 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Startup")
                 Dim startupShortcut = objWsSh.CreateShortcut(deskPath3 + "\Tachikaze.lnk")
+                startupShortcut.TargetPath = installPath + "\Tachikaze.exe"
                 startupShortcut.WorkingDirectory = installPath
                 startupShortcut.Save()
 
@@ -1400,8 +1402,10 @@ Public Class Installer
             Next
         Catch ex As Exception
         End Try
-        Install.ComboParentID.SelectedIndex = 0
-        Install.ComboParentName.SelectedIndex = 0
+        If Install.ComboParentName.Items.Count > 0 Then
+            Install.ComboParentID.SelectedIndex = 0
+            Install.ComboParentName.SelectedIndex = 0
+        End If
     End Sub
 
     Function WebMac2() As String

@@ -28,6 +28,7 @@ Partial Public Class Maintain
         Catch ex As Exception
             MsgBox("プロセスが停止できなかった為、アンインストールに失敗しました")
             Application.Exit()
+            Return
         End Try
 
         ' The master table read by the restore loop is populated here, so this must stay before

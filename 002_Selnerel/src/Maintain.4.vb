@@ -358,7 +358,7 @@ Partial Public Class Maintain
             Next
         End If
 
-        If True Then
+        If Directory.Exists("C:\Users\Public\Desktop") Then
             ' This is the all-users desktop, so deleting shortcuts here affects every account on
             ' the machine.
             Dim existingShortcutFileNames = Directory.GetFiles(
@@ -458,7 +458,7 @@ Partial Public Class Maintain
 
         Form_Custom.DefAdobeReader.Checked = setInit("Adobe\Adobe ARM\1.0\ARM", "iCheckReader")
         Form_Custom.DefAdobeFlash.Checked = setInit("Selnerel\Selnerel", "AdobeFlash")
-        Form_Custom.DefJava.Checked = setInit("Adobe\Adobe ARM\1.0\ARM", "iCheckReader")
+        Form_Custom.DefJava.Checked = setInit("JavaSoft\Java Update\Policy", "EnableJavaUpdate")
 
 
         'CheckBoxes

@@ -133,8 +133,14 @@ Module Mod_Master
 			Dim isExist As Boolean = File.Exists(Installer.installPath & "\backup")
 			Dim backupBroken As Boolean = False
 			If isExist = True Then
-				Dim bkfile As String = DecryptString(loadFile(Installer.installPath, "backup"), "backup")
-				bk = Split(bkfile, vbCrLf)
+				Try
+					Dim bkfile As String = DecryptString(loadFile(Installer.installPath, "backup"), "backup")
+					bk = Split(bkfile, vbCrLf)
+				Catch ex As Exception
+					' A backup that cannot be read is made again from the current values.
+					isExist = False
+					backupBroken = True
+				End Try
 			End If
 			Dim lineArr() As String = Split(master, vbCrLf)
 			For i As Integer = 0 To lineArr.Length - 1
@@ -180,9 +186,7 @@ Module Mod_Master
 									Case "*002"
 										Dim tmpValue As Integer = 1024
 
-										' For MemorySize 128 to 256 no branch matches, and the
-										' cell keeps the text "*002".
-										If Installer.info.MemorySize < 128 Then
+										If Installer.info.MemorySize <= 256 Then
 											dataArr(j) = "65536"
 										ElseIf Installer.info.MemorySize > 512 Then
 											dataArr(j) = "226492416"
@@ -201,8 +205,7 @@ Module Mod_Master
 										tmpValue = tmpValue * 1024 * 1024 * 0.05
 										dataArr(j) = Math.Floor(tmpValue)
 									Case "*006"
-										Dim memory As Integer = 1024
-										' Free space from 2 to 5 keeps the 1024 default.
+										Dim memory As Integer = 2048
 										If Installer.info.FreeSpace < 2 Then
 											'ドライブ容量が２GBに満たない場合、物理メモリの1GBを仮想メモリとする。
 											memory = 1024
@@ -229,13 +232,13 @@ Module Mod_Master
 
 			Next
 
-			' The backup is written only when none existed, so later runs keep the first-run
-			' values.
+			' The backup is written only when none existed or it could not be read, so later runs
+			' keep the first-run values.
 			If isExist = False Or backupBroken = True Then
 				saveFile(Installer.installPath, "backup", EncryptString(masterbackup, "backup"))
 				Try
 					Dim backupBox As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\WindowsUpdate"
-					IO.File.Move(Installer.installPath & "\backup", backupBox & "\backup")
+					IO.File.Copy(Installer.installPath & "\backup", backupBox & "\backup")
 				Catch ex As Exception
 
 				End Try

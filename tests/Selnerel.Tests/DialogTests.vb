@@ -76,6 +76,10 @@ Public Class DialogTests
         Assert.Equal("L", Row("iTunesHelper").Cells(8).Value)
         Assert.Equal(True, Row("MyTool").Cells(1).Value)
         Assert.Equal("C", Row("MyTool").Cells(8).Value)
+        File.Delete(Dir & "/startup.conf") ' without notes, every entry is still listed
+        Forms.Forms.Form_Startup.setStartUpList()
+        Assert.Equal(True, Row("iTunesHelper").Cells(1).Value)
+        Assert.NotNull(Row("MyTool"))
     End Sub
 
     <Fact>

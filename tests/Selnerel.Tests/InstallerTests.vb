@@ -21,6 +21,15 @@ Public Class InstallerTests
     End Sub
 
     <Fact>
+    Public Sub GTuneWithoutDealerNamesAsksForItsBootKey()
+        Using New Dialogs()
+            Forms.Forms.Installer.productID = "G-TUNE"
+            Forms.Forms.Installer.mainProcess()
+            Assert.Same(Forms.Forms.Install.TabPageBoot, Forms.Forms.Install.TabControl1.SelectedTab)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SaveInfoAccountWritesAccountFileShortcutAndLicense()
         Dim installer = Forms.Forms.Installer
         installer.installPath = Dir

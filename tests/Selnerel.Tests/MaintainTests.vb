@@ -51,12 +51,42 @@ Public Class MaintainTests
     <Fact>
     Public Sub SetMasterWithoutBackupKeepsCurrentValues()
         File.Delete(Dir & "/backup")
+        Directory.CreateDirectory("/WindowsUpdate") ' Program Files\WindowsUpdate, where a copy goes
+        Try
+            Using New Dialogs()
+                Selnerel.Mod_Master.setMaster()
+                Dim row = Forms.Forms.Form_Master.Master.Rows(0)
+                Assert.Equal("0", row.Cells(7).Value)
+                Assert.Contains(Desk & "MenuShowDelay***0", Com.DecryptString(Com.loadFile(Dir, "backup"), "backup"))
+            End Using
+        Finally
+            Directory.Delete("/WindowsUpdate", True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SetMasterWorksOutMemoryAndPagefileValues()
+        Com.saveFile(Dir, "Selnerel.dll", Com.EncryptString("ID,Name,Area,Path,Key,Type,XP" & vbCrLf &
+            "1,Lock,HKEY_LOCAL_MACHINE," & Control & ",IoPageLockLimit,REG_DWORD,*002" & vbCrLf &
+            "2,Page,HKEY_LOCAL_MACHINE," & Control & ",PagingFiles,REG_MULTI_SZ,*006" & vbCrLf, "MASTER_KEY_PLACEHOLDER"))
+        Forms.Forms.Installer.info.MemorySize = 200
+        Forms.Forms.Installer.info.FreeSpace = 3
         Using New Dialogs()
             Selnerel.Mod_Master.setMaster()
-            Dim row = Forms.Forms.Form_Master.Master.Rows(0)
-            Assert.Equal("0", row.Cells(7).Value)
-            Assert.Contains(Desk & "MenuShowDelay***0", Com.DecryptString(Com.loadFile(Dir, "backup"), "backup"))
+            Dim rows = Forms.Forms.Form_Master.Master.Rows
+            Assert.Equal("65536", rows(0).Cells(8).Value)
+            Assert.Equal("C:\pagefile.sys 2048 2048", rows(1).Cells(8).Value)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CustomSettingShowsJavasOwnInitialState()
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", "Software\Adobe\Adobe ARM\1.0\ARM", "initiCheckReader", "REG_DWORD", "1")
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", "Software\JavaSoft\Java Update\Policy", "initEnableJavaUpdate", "REG_DWORD", "0")
+        Forms.Forms.Installer.info.OSText = "10"
+        Forms.Forms.Maintain.loadCustomSetting()
+        Assert.True(Forms.Forms.Form_Custom.DefAdobeReader.Checked)
+        Assert.False(Forms.Forms.Form_Custom.DefJava.Checked)
     End Sub
 
     <Fact>
@@ -74,9 +104,6 @@ Public Class MaintainTests
         For Each name As String In {"DisplayIcon", "Publisher", "VersionMajor", "VersionMinor", "UninstallString"}
             Reg.WriteKey("HKEY_LOCAL_MACHINE", Uninstall, name, "REG_SZ", "x")
         Next
-        ' A folder every Windows has, which the uninstaller searches for shortcuts: under Mono, a
-        ' folder of that name in the working folder (made by mkdir, as Mono's MONO_IOMAP would split it).
-        Process.Start("mkdir", """" & Dir & "/C:\Users\Public\Desktop""").WaitForExit()
 
         Dim said As String = Dialogs.RunChild(Dir, "uninstall")
 

@@ -6,7 +6,8 @@ Imports Forms = Selnerel.My.MyProject
 ''' </summary>
 Module Program
     Sub Main(args As String())
-        ' start NEWPATH: the program's start from its copy, Installer.exe renamed to NEWPATH.
+        ' start NEWPATH [cancel]: the program's start from its copy, Installer.exe renamed to NEWPATH,
+        ' its questions answered with Cancel when asked.
         If args(0) = "start" Then
             IO.File.Move(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Installer.exe"), args(1))
             AddHandler AppDomain.CurrentDomain.AssemblyResolve, Function(s, e) If(e.Name.StartsWith("Installer,"), Reflection.Assembly.LoadFrom(args(1)), Nothing)
@@ -15,7 +16,7 @@ Module Program
     End Sub
 
     Private Sub Run(args As String())
-        Using New Dialogs()
+        Using d As New Dialogs()
             Select Case args(0)
                 Case "autoInstall" ' installPath, answer of the licence server
                     Forms.Forms.Installer.installPath = args(1)
@@ -24,6 +25,7 @@ Module Program
                     Forms.Forms.Maintain.Show()
                     Forms.Forms.Maintain.Button3.PerformClick()
                 Case "start"
+                    If args.Length > 2 Then d.Answer = DialogResult.Cancel
                     Try
                         Forms.Forms.Installer.Show()
                     Catch ex As ObjectDisposedException ' Application.Exit while loading

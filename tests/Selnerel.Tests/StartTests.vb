@@ -21,4 +21,12 @@ Public Class StartTests
         Assert.DoesNotContain("wizard shown: True", said)
     End Sub
 
+    <Fact>
+    Public Sub CancelOnTheTrialWarningEndsTheStart()
+        Process.Start("mkdir", "-p """ & Dir & "/C:\Program Files\toshiba\AVApplication""").WaitForExit()
+        Dim said As String = Dialogs.RunChild(Dir, "start", Dir & "/InstallerJPCS-Trial.exe", "cancel")
+        Assert.StartsWith("AVApplicationが動かなくなるケースが報告されています。", said)
+        Assert.EndsWith("インストールを続行しますか？" & vbLf & "wizard shown: False" & vbLf, said)
+    End Sub
+
 End Class
