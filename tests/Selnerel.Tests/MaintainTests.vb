@@ -48,9 +48,12 @@ Public Class MaintainTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub SetMasterWithoutBackupKeepsCurrentValues()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub SetMasterWithoutReadableBackupKeepsCurrentValues(unreadable As Boolean)
         File.Delete(Dir & "/backup")
+        If unreadable Then File.WriteAllText(Dir & "/backup", "broken")
         Directory.CreateDirectory("/WindowsUpdate") ' Program Files\WindowsUpdate, where a copy goes
         Try
             Using New Dialogs()
