@@ -31,7 +31,8 @@ Module RegClean
 
             Common.saveFile(MonitorForm.installPath, f + ".ger", file)
         Catch ex As Exception
-
+            ' Without the saved report nothing is deleted.
+            file = ""
         End Try
     End Sub
     Public Sub delete()

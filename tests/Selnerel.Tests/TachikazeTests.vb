@@ -49,6 +49,14 @@ Public Class TachikazeTests
     End Sub
 
     <Fact>
+    Public Sub StartDeletesNothingWhenTheReportCannotBeSaved()
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", Settings, "Path", "REG_SZ", Dir & "/moved")
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", Settings, "Reg", "REG_DWORD", "1")
+        Forms.Forms.MonitorForm.Show()
+        Assert.Equal(Dir & "/nowhere", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path"))
+    End Sub
+
+    <Fact>
     Public Sub CleanFindsMissingTargetsInEachArea()
         Dim gone As String = Dir & "\gone.exe", kept As String = Dir & "\kept.exe"
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\Help", "gone.hlp", "REG_SZ", gone)
