@@ -103,7 +103,7 @@ Module RegClean
                     Dim tmpKey As String = key(count)
                     Dim tmpValue As String = Registry.ReadKey(area, path, tmpKey)
                     Dim keypath As String = area + "\" + path + "\" + tmpKey
-                    Dim data As String = tmpValue.Replace(";", " ")
+                    Dim data As String = tmpValue.Split(";"c)(0)
 
                     Dim keyHead As String = keypath.Substring(keypath.LastIndexOf("\"c) + 1)
                     data = replacePath(data)

@@ -16,7 +16,7 @@ Public Class TachikazeTests
         Reg.WriteKey("HKEY_LOCAL_MACHINE", Settings, "Path", "REG_SZ", Dir)
         File.WriteAllText(Dir & "/kept.exe", "")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path", "REG_SZ", Dir & "/nowhere")
-        Reg.WriteKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path", "REG_SZ", Dir)
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path", "REG_SZ", Dir & ";" & Dir & "\bin;")
         Reg.WriteKey("HKEY_USERS", Apps, "", "REG_SZ", "Apps")
         Reg.WriteKey("HKEY_USERS", Apps & "\Named", "", "REG_SZ", "Named")
         Reg.WriteKey("HKEY_USERS", Apps & "\Empty\.Default", "", "REG_SZ", "x")
@@ -33,7 +33,7 @@ Public Class TachikazeTests
         Forms.Forms.MonitorForm.Show()
         Assert.Contains("B###REG_SZ###HKEY_LOCAL_MACHINE###" & AppPaths & "\gone.exe###Path###", Report())
         Assert.Equal("N/F", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path"))
-        Assert.Equal(Dir, Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path"))
+        Assert.Equal(Dir & ";" & Dir & "\bin;", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path"))
         Assert.Null(Reg.GetSubKeyNames("HKEY_USERS", Apps & "\OldApp"))
         Assert.Equal("x", Reg.ReadKey("HKEY_USERS", Apps & "\Empty\.Default", "")) ' flagged, but not empty
         Assert.Equal("Named", Reg.ReadKey("HKEY_USERS", Apps & "\Named", ""))
