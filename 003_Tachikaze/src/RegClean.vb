@@ -251,7 +251,7 @@ Module RegClean
                     Dim tmpKey As String = key(count)
                     Dim tmpValue As String = Registry.ReadKey(area, path, tmpKey)
                     Dim keypath As String = area + "\" + path + "\" + tmpKey
-                    Dim data As String = tmpValue.Substring(0, tmpValue.LastIndexOf(".") + 4)
+                    Dim data As String = tmpValue.Substring(0, tmpValue.IndexOf(":"c, 2))
                     data = replacePath(data)
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else

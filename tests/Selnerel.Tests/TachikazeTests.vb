@@ -63,7 +63,7 @@ Public Class TachikazeTests
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\Help", "kept.hlp", "REG_SZ", kept)
         Dim fw As String = "SYSTEM\CurrentControlSet\Services\SharedAccess\Parameters\FirewallPolicy\StandardProfile\AuthorizedApplications\list"
         Reg.WriteKey("HKEY_LOCAL_MACHINE", fw, gone, "REG_SZ", gone & ":*:Enabled:Gone")
-        Reg.WriteKey("HKEY_LOCAL_MACHINE", fw, kept, "REG_SZ", kept & ":*:Enabled:Kept")
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", fw, kept, "REG_SZ", kept & ":*:Enabled:Kept 1.0 app")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\SharedDlls", gone, "REG_DWORD", "1")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\SharedDlls", kept, "REG_DWORD", "1")
         Reg.WriteKey("HKEY_CURRENT_USER", "Software\Microsoft\Windows\ShellNoRoam\MUICache", gone, "REG_SZ", "Gone")
