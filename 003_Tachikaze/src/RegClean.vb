@@ -346,9 +346,7 @@ Module RegClean
     Public Function replacePath(ByVal p As String) As String
         Dim outstring As String = p
         If p.IndexOf("%") >= 0 And p.IndexOf("%") <> p.LastIndexOf("%") Then
-            Dim ENV1 As String = p.Substring(p.IndexOf("%"), p.LastIndexOf("%") - p.IndexOf("%") + 1)
-            Dim ENV2 As String = p.Substring(p.IndexOf("%") + 1, p.LastIndexOf("%") - p.IndexOf("%") - 1)
-            p = p.Replace(ENV1, Environ(ENV2))
+            p = Environment.ExpandEnvironmentVariables(p)
         End If
         p = p.Replace("""", "")
         Return p

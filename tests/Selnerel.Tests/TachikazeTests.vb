@@ -61,6 +61,9 @@ Public Class TachikazeTests
         Dim gone As String = Dir & "\gone.exe", kept As String = Dir & "\kept.exe"
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\Help", "gone.hlp", "REG_SZ", gone)
         Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\Help", "kept.hlp", "REG_SZ", kept)
+        Environment.SetEnvironmentVariable("KEPT_DIR", Dir)
+        Environment.SetEnvironmentVariable("KEPT_EXE", "kept.exe")
+        Reg.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\Help", "kept2.hlp", "REG_EXPAND_SZ", "%KEPT_DIR%\%KEPT_EXE%")
         Dim fw As String = "SYSTEM\CurrentControlSet\Services\SharedAccess\Parameters\FirewallPolicy\StandardProfile\AuthorizedApplications\list"
         Reg.WriteKey("HKEY_LOCAL_MACHINE", fw, gone, "REG_SZ", gone & ":*:Enabled:Gone")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", fw, kept, "REG_SZ", kept & ":*:Enabled:Kept 1.0 app")
