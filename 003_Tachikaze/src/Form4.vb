@@ -121,6 +121,7 @@ Public Class Form4
                     ' killed.
                     If _processFile.IndexOf(p) <> -1 Then
                         p2.Kill()
+                        p2.WaitForExit()
                     End If
 
                 Catch ex As System.ComponentModel.Win32Exception
