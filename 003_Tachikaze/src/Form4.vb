@@ -101,12 +101,12 @@ Public Class Form4
 
             _processFile = ""
 
-            ' Idle の時は飛ばす
-            If processList(i).ProcessName = "Idle" Then
-                Continue For
-            End If
-
             Try
+                ' Idle の時は飛ばす
+                If processList(i).ProcessName = "Idle" Then
+                    Continue For
+                End If
+
                 ' プロセスグループ内の特定のプロセスを返します
                 Dim p2 As Process = Process.GetProcessById(processList(i).Id)
 
