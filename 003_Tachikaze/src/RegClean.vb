@@ -256,7 +256,7 @@ Module RegClean
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else
                         Dim t As String = Registry.ReadType(area, path, tmpKey)
-                        If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey + vbNewLine) = -1 Then
+                        If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey + "###") = -1 Then
                             file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                         End If
                     End If
