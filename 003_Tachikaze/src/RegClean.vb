@@ -203,7 +203,7 @@ Module RegClean
                         data = data.Substring(0, data.LastIndexOf(","))
                     End If
                     If data.IndexOf("\") < 0 Then
-                        data = "C:\WINDOWS\system32\" + data
+                        data = Environment.GetFolderPath(Environment.SpecialFolder.System) + "\" + data
                     End If
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else
