@@ -24,7 +24,7 @@ Module RegClean
 
             GetDeepPath("W", "HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\App Management\ARPCache")
 
-            GetDeepEmpty("Y", "HKEY_USERS", "S-1-5-21-3866865079-3118727411-4139805199-500\AppEvents\Schemes\Apps")
+            GetDeepEmpty("Y", "HKEY_CURRENT_USER", "AppEvents\Schemes\Apps")
 
 
             Dim f As String = System.DateTime.Now.ToString("yyyy-MM-dd HH-mm-ss")

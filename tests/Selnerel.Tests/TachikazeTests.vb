@@ -9,7 +9,7 @@ Public Class TachikazeTests
     Inherits Scratch
 
     Private Const AppPaths As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths"
-    Private Const Apps As String = "S-1-5-21-3866865079-3118727411-4139805199-500\AppEvents\Schemes\Apps"
+    Private Const Apps As String = "AppEvents\Schemes\Apps"
 
     Public Sub New()
         Forms.Forms.MonitorForm = Nothing
@@ -17,10 +17,10 @@ Public Class TachikazeTests
         File.WriteAllText(Dir & "/kept.exe", "")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path", "REG_SZ", Dir & "/nowhere")
         Reg.WriteKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path", "REG_SZ", Dir & ";" & Dir & "\bin;")
-        Reg.WriteKey("HKEY_USERS", Apps, "", "REG_SZ", "Apps")
-        Reg.WriteKey("HKEY_USERS", Apps & "\Named", "", "REG_SZ", "Named")
-        Reg.WriteKey("HKEY_USERS", Apps & "\Empty\.Default", "", "REG_SZ", "x")
-        Microsoft.Win32.Registry.Users.CreateSubKey(Apps & "\OldApp").Close()
+        Reg.WriteKey("HKEY_CURRENT_USER", Apps, "", "REG_SZ", "Apps")
+        Reg.WriteKey("HKEY_CURRENT_USER", Apps & "\Named", "", "REG_SZ", "Named")
+        Reg.WriteKey("HKEY_CURRENT_USER", Apps & "\Empty\.Default", "", "REG_SZ", "x")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Apps & "\OldApp").Close()
     End Sub
 
     Private Function Report() As String
@@ -34,9 +34,9 @@ Public Class TachikazeTests
         Assert.Contains("B###REG_SZ###HKEY_LOCAL_MACHINE###" & AppPaths & "\gone.exe###Path###", Report())
         Assert.Equal("N/F", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\gone.exe", "Path"))
         Assert.Equal(Dir & ";" & Dir & "\bin;", Reg.ReadKey("HKEY_LOCAL_MACHINE", AppPaths & "\kept.exe", "Path"))
-        Assert.Null(Reg.GetSubKeyNames("HKEY_USERS", Apps & "\OldApp"))
-        Assert.Equal("x", Reg.ReadKey("HKEY_USERS", Apps & "\Empty\.Default", "")) ' flagged, but not empty
-        Assert.Equal("Named", Reg.ReadKey("HKEY_USERS", Apps & "\Named", ""))
+        Assert.Null(Reg.GetSubKeyNames("HKEY_CURRENT_USER", Apps & "\OldApp"))
+        Assert.Equal("x", Reg.ReadKey("HKEY_CURRENT_USER", Apps & "\Empty\.Default", "")) ' flagged, but not empty
+        Assert.Equal("Named", Reg.ReadKey("HKEY_CURRENT_USER", Apps & "\Named", ""))
     End Sub
 
     <Fact>
@@ -84,7 +84,7 @@ Public Class TachikazeTests
         Assert.Contains("I###REG_DWORD###HKEY_LOCAL_MACHINE###SOFTWARE\Microsoft\Windows\CurrentVersion\SharedDlls###" & gone, found)
         Assert.Contains("J###REG_SZ###HKEY_CURRENT_USER###Software\Microsoft\Windows\ShellNoRoam\MUICache###" & gone, found)
         Assert.Contains("Q###REG_SZ###HKEY_LOCAL_MACHINE###" & patches & "\1###LocalPackage", found)
-        Assert.Contains("Y###N/F###HKEY_USERS###" & Apps & "###empty", found) ' Mono keeps key names in lower case
+        Assert.Contains("Y###N/F###HKEY_CURRENT_USER###" & Apps & "###empty", found) ' Mono keeps key names in lower case
         Assert.DoesNotContain(found, Function(l) l.Contains("kept") Or l.EndsWith("\2###LocalPackage") Or l.EndsWith("Named"))
     End Sub
 
