@@ -89,14 +89,14 @@ Partial Public Class Install
 
 
             Dim MAC As String = getPrimaryMAC(True, True)
-            Dim tuneResult As String = WebInstaller1(getLetterOrDigit(LicUser.Text), getLetterOrDigit(LicTune.Text), MAC, "", "", "", "", "", "")
-            Dim protectResult As String = WebInstaller2(getLetterOrDigit(LicUser.Text), getLetterOrDigit(LicProtect.Text), MAC, "", "", "", "", "", "")
+            Dim tuneResult As String = WebInstallerTune(getLetterOrDigit(LicUser.Text), getLetterOrDigit(LicTune.Text), MAC, "", "", "", "", "", "")
+            Dim protectResult As String = WebInstallerProtect(getLetterOrDigit(LicUser.Text), getLetterOrDigit(LicProtect.Text), MAC, "", "", "", "", "", "")
             If tuneResult = "install" And protectResult = "install" Then
                 Cursor = Cursors.WaitCursor
 
                 Try
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Selnerel\Selnerel", "Path", "REG_SZ", programdir)
-                    Dim parent As String = checParent(getLetterOrDigit(UserID.Text))
+                    Dim parent As String = getParent(getLetterOrDigit(UserID.Text))
                     Dim currentDir As String = Directory.GetCurrentDirectory
                     ProgressBar1.Value = 91
                     updateFile(programdir, "Selnerel.exe")

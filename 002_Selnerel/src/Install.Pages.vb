@@ -55,7 +55,7 @@ Partial Public Class Install
     End Function
 #End Region
 
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles listLic.CellContentClick
+    Private Sub listLic_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles listLic.CellContentClick
         'リストクリックで値セット
         License.Text = ""
         Dim dgv As DataGridView = CType(sender, DataGridView)
@@ -214,7 +214,7 @@ Partial Public Class Install
     Private Sub nextAA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextAA.Click
         If MailBox.Text <> "" Then
             setList(0, MailBox.Text, vbCrLf)
-            Dim result() As String = Split(checkTrialLicense1(MailBox.Text), ",")
+            Dim result() As String = Split(checkTrialLicense(MailBox.Text), ",")
             UserID.Text = result(0)
             If UserID.Text = "8hvhmbny" Or UserID.Text = "gbfijhn" Or UserID.Text = "3zdhyues" Then
                 Path.Text = "C:\Selnerel"
@@ -484,10 +484,10 @@ Partial Public Class Install
                 Try
                     Dim couponLicense As String = " "
                     Dim cnt As Integer = 14
-                    Dim decirileClupon As String
+                    Dim decodedCoupon As String
                     Try
-                        decirileClupon = getDecodeCoupon(TextBoxCoupon.Text)
-                        couponLicense = WebCheckID(decirileClupon)
+                        decodedCoupon = getDecodeCoupon(TextBoxCoupon.Text)
+                        couponLicense = WebCheckID(decodedCoupon)
                     Catch exWeb As Exception
                     End Try
                     If couponLicense <> "" Then

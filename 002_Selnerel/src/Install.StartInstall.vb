@@ -78,14 +78,14 @@ Partial Public Class Install
             Dim enable As String
             enable = ""
             If Installer.productID = "G-Premium" Or Installer.productID = "SMP" Or Installer.productID = "WELVORIX-M-Premium" Or Installer.productID = "高速タキザワくん" Or Installer.productID = "ixmefen" Or Installer.productID = "Peace" Or Installer.productID = "JES" Then
-                enable = WebInstaller1(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(License.Text), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
+                enable = WebInstallerTune(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(License.Text), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
                 ' This call replaces the result of the call above, so for these products only the
                 ' second online check decides whether installation goes ahead.
-                enable = WebInstaller2(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(Installer.makeProtect), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
+                enable = WebInstallerProtect(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(Installer.makeProtect), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
             ElseIf Installer.productID = "WELVORIX-M-Protect" Then
-                enable = WebInstaller2(Common.getLetterOrDigit(IDBox2.Text), Common.getLetterOrDigit(Installer.makeProtect), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
+                enable = WebInstallerProtect(Common.getLetterOrDigit(IDBox2.Text), Common.getLetterOrDigit(Installer.makeProtect), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
             ElseIf TP.Text = "2" And Installer.productID <> "pritavex" Then
-                enable = WebInstaller2(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(License.Text), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
+                enable = WebInstallerProtect(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(License.Text), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
             Else
                 enable = WebInstaller(Common.getLetterOrDigit(UserID.Text), Common.getLetterOrDigit(License.Text), macAddress, MailAddress.Text, Tel.Text, ComName.Text, FName.Text, hspID, accountInfo)
             End If
@@ -122,7 +122,7 @@ Partial Public Class Install
                     ' The parent code is looked up from the same letter-or-digit filtered UserID
                     ' that was sent online. It drives both the file source above and the branding
                     ' chain below.
-                    parent = checParent(Common.getLetterOrDigit(UserID.Text))
+                    parent = getParent(Common.getLetterOrDigit(UserID.Text))
                     Dim FilePath As String
                     Dim file As String
                     Dim files() As String

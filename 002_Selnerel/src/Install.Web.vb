@@ -52,12 +52,12 @@ Partial Public Class Install
                     Return ""
                 End If
                 installProtect = True
-                Return WebInstaller2(id, pass, m, mail, tel, name, fname, ucid, grand)
+                Return WebInstallerProtect(id, pass, m, mail, tel, name, fname, ucid, grand)
             End If
         End If
     End Function
 
-    Public Function WebInstaller1(ByVal id As String, ByVal pass As String, ByVal m As String, ByVal mail As String, ByVal tel As String, ByVal name As String, ByVal fname As String, ByVal ucid As String, ByVal grand As String) As String
+    Public Function WebInstallerTune(ByVal id As String, ByVal pass As String, ByVal m As String, ByVal mail As String, ByVal tel As String, ByVal name As String, ByVal fname As String, ByVal ucid As String, ByVal grand As String) As String
         'URLを指定
 
         Dim reqstr As String = "id=" + id + "&pass=" + pass + "&mac=" + m + "&mail=" + mail + "&tel=" + tel + "&name=" + name + "&fname=" + fname + "&ucid=" + ucid + "&grand=" + grand + "&overwrite=true"
@@ -106,7 +106,7 @@ Partial Public Class Install
         End If
     End Function
 
-    Public Function WebInstaller2(ByVal id As String, ByVal pass As String, ByVal m As String, ByVal mail As String, ByVal tel As String, ByVal name As String, ByVal fname As String, ByVal ucid As String, ByVal grand As String) As String
+    Public Function WebInstallerProtect(ByVal id As String, ByVal pass As String, ByVal m As String, ByVal mail As String, ByVal tel As String, ByVal name As String, ByVal fname As String, ByVal ucid As String, ByVal grand As String) As String
         'URLを指定
         Dim reqstr As String = "id=" + id + "&pass=" + pass + "&mac=" + m + "&mail=" + mail + "&tel=" + tel + "&name=" + name + "&fname=" + fname + "&ucid=" + ucid + "&grand=" + grand + "&overwrite=true"
         If Installer.productID = "瞬速王" Or Installer.productID = "SMT" Or Installer.productID = "SMP" Or Installer.productID = "G-Premium" Or Installer.productID = "RSV" Then
@@ -464,7 +464,7 @@ Partial Public Class Install
         Return ""
     End Function
 
-    Public Function checParent(ByVal id As String) As String
+    Public Function getParent(ByVal id As String) As String
         Dim data As String = ""
         Dim httpReq As HttpWebRequest = Nothing
         Dim httpRes As HttpWebResponse = Nothing
@@ -483,7 +483,7 @@ Partial Public Class Install
         Return ""
     End Function
 
-    Public Function checkTrialLicense1(ByVal mailaddrs As String) As String
+    Public Function checkTrialLicense(ByVal mailaddrs As String) As String
         Dim data As String = ""
         Dim httpReq As HttpWebRequest = Nothing
         Dim httpRes As HttpWebResponse = Nothing

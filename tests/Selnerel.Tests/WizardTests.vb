@@ -59,7 +59,7 @@ Public Class WizardTests
         w.TabControl1.SelectedTab = w.TabPageList
         Refused(w.nextList, "有効なライセンスが見つかりません")
         w.listLic.Rows.Add(False, "Tune", "KEY-1", "", "", "", "1")
-        w.GetType().GetMethod("DataGridView1_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {w.listLic, New DataGridViewCellEventArgs(0, 0)})
+        w.GetType().GetMethod("listLic_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {w.listLic, New DataGridViewCellEventArgs(0, 0)})
         Click(w.nextList, w.TabPageMail)
         Assert.Equal("KEY-1", w.License.Text)
         Assert.False(w.TelNum1.Visible) ' checkParent: an existing account gives only its mail address
