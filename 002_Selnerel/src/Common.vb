@@ -65,10 +65,10 @@ Partial Public Module Common
         End Using
     End Function
 
-    ''' <summary>The first address of getAllMACAddress2.</summary>
+    ''' <summary>The first address of getAllMACAddress.</summary>
     Public Function getPrimaryMAC(ByVal showError As Boolean, ByVal throwError As Boolean) As String
         Try
-            Return Split(getAllMACAddress2(), ",")(0)
+            Return Split(getAllMACAddress(), ",")(0)
         Catch ex As Exception
             If showError Then MsgBox(ex.Message)
             If throwError Then Throw
@@ -77,7 +77,7 @@ Partial Public Module Common
     End Function
 
     ''' <summary>The MAC addresses of the network adapters, as 00:11:22:33:44:55, joined by commas.</summary>
-    Public Function getAllMACAddress2() As String
+    Public Function getAllMACAddress() As String
         Dim macs As New List(Of String)
         For Each nic As NetworkInterface In NetworkInterface.GetAllNetworkInterfaces()
             Dim b As Byte() = nic.GetPhysicalAddress().GetAddressBytes()

@@ -401,7 +401,7 @@ Public Class Installer
 
     Sub mainProcess()
         Dim isOnline As Boolean = False
-        scalling()
+        scaling()
         Try
         Catch ex As Exception
 
@@ -441,7 +441,7 @@ Public Class Installer
 
             Dim license As String
 
-            ans = WebMac2()
+            ans = WebMacAll()
             objWsSh = CreateObject("Wscript.Shell")
             deskPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
             programPath = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") + "\"
@@ -957,7 +957,7 @@ Public Class Installer
             End If
 
         Catch ex As Exception
-            MsgBox("インストール判定でエラー" & vbCrLf & "MAC:" & Common.getAllMACAddress2().Replace(",", vbCrLf) & vbCrLf & ex.Message())
+            MsgBox("インストール判定でエラー" & vbCrLf & "MAC:" & Common.getAllMACAddress().Replace(",", vbCrLf) & vbCrLf & ex.Message())
             End
         End Try
 
@@ -1408,11 +1408,11 @@ Public Class Installer
         End If
     End Sub
 
-    Function WebMac2() As String
+    Function WebMacAll() As String
         Dim ans As String = ""
         Dim macs As String = ""
         Dim m As String = ""
-        macs = Common.getAllMACAddress2()
+        macs = Common.getAllMACAddress()
         Dim str() As String = Split(macs, ",")
         For Each m In str
             Try
@@ -1432,7 +1432,7 @@ Public Class Installer
         Return ans
     End Function
 
-    Sub scalling()
+    Sub scaling()
         '[ラベル]'--------------------------------------------------------------------------------------
         Common.AutoScaleLabel(Install.Label1)
         Common.AutoScaleLabel(Install.Label2)
