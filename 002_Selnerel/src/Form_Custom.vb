@@ -1,6 +1,6 @@
 Public Class Form_Custom
 
-    Private Sub RepairAdobe_Click(sender As System.Object, e As System.EventArgs) Handles Submit.Click
+    Private Sub Submit_Click(sender As System.Object, e As System.EventArgs) Handles Submit.Click
         ' The progress bar is laid over Submit's area, so swapping visibility replaces the button
         ' with progress and leaves nothing to click again.
         Submit.Visible = False
@@ -35,13 +35,13 @@ Public Class Form_Custom
                 'iTunesサービスの停止
                 For Each dgv As DataGridViewRow In Selnerel.Form_Startup.StartUpList.Rows
                     ' Columns 8, 9 and 10 must stay in step with Form_Startup's grid: 9 is the
-                    ' entry name, 8 the command and 10 the arguments.
+                    ' entry name, 8 its type (S, C or L) and 10 its command.
                     Dim name As String = dgv.Cells(9).Value
                     If (name = "iTunes" Or name = "iTunesHelper") Then
                         'スタートアップから外す
                         Dim com As String = dgv.Cells(8).Value
                         Dim args As String = dgv.Cells(10).Value
-                        Form_Startup.disenableStartup(com, name, args)
+                        Form_Startup.disableStartup(com, name, args)
                     End If
                 Next
                 disableService("Bonjour サービス")
@@ -88,7 +88,7 @@ Public Class Form_Custom
                         'スタートアップから外す
                         Dim com As String = dgv.Cells(8).Value
                         Dim args As String = dgv.Cells(10).Value
-                        Form_Startup.disenableStartup(com, name, args)
+                        Form_Startup.disableStartup(com, name, args)
                     End If
                 Next
             Else
@@ -125,7 +125,7 @@ Public Class Form_Custom
                         'スタートアップから外す
                         Dim com As String = dgv.Cells(8).Value
                         Dim args As String = dgv.Cells(10).Value
-                        Form_Startup.disenableStartup(com, name, args)
+                        Form_Startup.disableStartup(com, name, args)
                     End If
                 Next
             Else

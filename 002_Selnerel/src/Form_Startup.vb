@@ -22,8 +22,8 @@ Public Class Form_Startup
             info += getStartUpListFromReg("HKEY_CURRENT_USER", "C")
             info += getStartUpListFromReg("HKEY_LOCAL_MACHINE", "L")
             '無効にしたアイテム
-            info += getStartUpListFromDisenableReg()
-            info += getStartUpListFromDisenableFile()
+            info += getStartUpListFromDisabledReg()
+            info += getStartUpListFromDisabledFile()
 
         Catch ex As Exception
 
@@ -35,16 +35,16 @@ Public Class Form_Startup
                 ' Each record is "flag,name,command,True|False". A command that itself contains a
                 ' comma gives more than four fields and the entry is not listed.
                 If itemList.Length <> 4 Then Continue For
-                Dim comandname As String = itemList(0)
-                Dim format As String = itemList(1)
+                Dim flag As String = itemList(0)
+                Dim name As String = itemList(1)
                 Dim path2 As String = itemList(2)
                 ' Cuts arguments off the command: everything from the first space after the last
                 ' backslash is dropped. For example, "C:\Program Files\App\app.exe -min" becomes
                 ' "C:\Program Files\App\app.exe". Quotes are stripped afterwards.
-                Dim iFirstSpacePos As Integer = path2.LastIndexOf("\"c)
-                If iFirstSpacePos > 0 Then
-                    If path2.IndexOf(" ", iFirstSpacePos) > 0 Then
-                        path2 = path2.Substring(0, path2.IndexOf(" ", iFirstSpacePos))
+                Dim lastBackslashPos As Integer = path2.LastIndexOf("\"c)
+                If lastBackslashPos > 0 Then
+                    If path2.IndexOf(" ", lastBackslashPos) > 0 Then
+                        path2 = path2.Substring(0, path2.IndexOf(" ", lastBackslashPos))
                     End If
                 End If
                 path2 = path2.Replace("""", "")
@@ -53,8 +53,8 @@ Public Class Form_Startup
                 ' Split(vbCrLf) at the loop head splits on the carriage return only, so every line
                 ' after the first still starts with a line feed. That makes the flag two
                 ' characters, for example LF + "S", and this keeps just the letter.
-                If comandname.Length = 2 Then
-                    comandname = comandname.Substring(1, 1)
+                If flag.Length = 2 Then
+                    flag = flag.Substring(1, 1)
                 End If
                 ' Entries whose target lies under the system folder are never listed.
                 ' windowsFolder was lowercased, so this comparison ignores case. Where there is no
@@ -69,7 +69,7 @@ Public Class Form_Startup
                 Dim versionInfo As System.Diagnostics.FileVersionInfo = _
                     System.Diagnostics.FileVersionInfo. _
                     GetVersionInfo(path2)
-                column.Cells(3).Value = format
+                column.Cells(3).Value = name
                 ' The file description takes priority over the Run value name or shortcut path.
                 If versionInfo.FileDescription <> "" Then
                     column.Cells(3).Value = versionInfo.FileDescription
@@ -81,8 +81,8 @@ Public Class Form_Startup
 
                 column.Cells(6).Value = path2
                 column.Cells(7).Value = versionInfo.CompanyName
-                column.Cells(8).Value = comandname
-                column.Cells(9).Value = format
+                column.Cells(8).Value = flag
+                column.Cells(9).Value = name
                 column.Cells(10).Value = itemList(2)
                 column.Cells(11).Value = itemList(3)
 
@@ -182,7 +182,7 @@ Public Class Form_Startup
         End Try
         Return info
     End Function
-    Function getStartUpListFromDisenableReg() As String
+    Function getStartUpListFromDisabledReg() As String
         Dim info As String = ""
         Dim value As String = ""
         Dim allitem As String()
@@ -208,7 +208,7 @@ Public Class Form_Startup
         End Try
         Return info
     End Function
-    Function getStartUpListFromDisenableFile() As String
+    Function getStartUpListFromDisabledFile() As String
         Dim info As String = ""
         Dim value As String = ""
         Dim allitem As String()
@@ -238,19 +238,19 @@ Public Class Form_Startup
             ' been committed yet still counts. The result is "True" or "False".
             Dim flag As String = row.Cells(0).GetEditedFormattedValue( _
                 rowIndex, context)
-            Dim comand As String = CType(row.Cells(8).Value, System.String)
-            Dim path As String = CType(row.Cells(9).Value, System.String)
-            Dim type As String = CType(row.Cells(10).Value, System.String)
-            Dim shortPath As String = CType(row.Cells(11).Value, System.String)
+            Dim type As String = row.Cells(8).Value
+            Dim name As String = row.Cells(9).Value
+            Dim command As String = row.Cells(10).Value
+            Dim current As String = row.Cells(11).Value
 
-            getChangeOnStartup += flag + "," + comand + "," + path + "," + type + vbCrLf
+            getChangeOnStartup += flag + "," + type + "," + name + "," + command + vbCrLf
             ' Only rows whose check state differs from their current state (column 11) are
             ' written. Untouched rows cause no registry or file change.
-            If flag = "True" And shortPath = "False" Then
-                ' Argument order maps to (flag S/C/L, name or shortcut path, command).
-                enableStartup(comand, path, type)
-            ElseIf flag = "False" And shortPath = "True" Then
-                disenableStartup(comand, path, type)
+            If flag = "True" And current = "False" Then
+                ' Argument order maps to (type S/C/L, name or shortcut path, command).
+                enableStartup(type, name, command)
+            ElseIf flag = "False" And current = "True" Then
+                disableStartup(type, name, command)
             End If
             rowIndex += 1
         Next
@@ -266,7 +266,7 @@ Public Class Form_Startup
                     objShortcut.TargetPath = path
                     objShortcut.Save()
                     ' Key names under startupfolder store the shortcut path with "\" replaced by
-                    ' "^". getStartUpListFromDisenableFile reverses this.
+                    ' "^". getStartUpListFromDisabledFile reverses this.
                     disc = disc.Replace("\", "^")
                     Registry.DeleteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupfolder", disc)
 
@@ -285,7 +285,7 @@ Public Class Form_Startup
 
         End Try
     End Sub
-    Sub disenableStartup(ByVal type As String, ByVal disc As String, ByVal path As String)
+    Sub disableStartup(ByVal type As String, ByVal disc As String, ByVal path As String)
         Try
             Select Case type
                 Case "S"
@@ -311,7 +311,7 @@ Public Class Form_Startup
                 Case "L"
                     Registry.DeleteValue("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Run", disc)
                     ' The record follows the startupreg layout, so entries disabled here are read
-                    ' back by getStartUpListFromDisenableReg.
+                    ' back by getStartUpListFromDisabledReg.
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _
                                       "command", "REG_SZ", path)
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Shared Tools\MSConfig\startupreg\" + disc, _

@@ -87,7 +87,7 @@ Partial Public Class Maintain
                     If id = "iTunes" Or id = "iTunesHelper" Then
                         Dim com = CStr(i.Cells(8).Value)
                         Dim loc = CStr(i.Cells(10).Value)
-                        Form_Startup.disenableStartup(com, id, loc)
+                        Form_Startup.disableStartup(com, id, loc)
                     End If
                 Next
                 ' These names match against Caption, so they must equal the display names on the
@@ -121,7 +121,7 @@ Partial Public Class Maintain
                     If id = "QuickTime Task" Then
                         Dim com = CStr(i.Cells(8).Value)
                         Dim loc = CStr(i.Cells(10).Value)
-                        Form_Startup.disenableStartup(com, id, loc)
+                        Form_Startup.disableStartup(com, id, loc)
                     End If
                 Next
             Else
@@ -147,7 +147,7 @@ Partial Public Class Maintain
                     If id = "TkBellExe" Then
                         Dim com = CStr(i.Cells(8).Value)
                         Dim loc = CStr(i.Cells(10).Value)
-                        Form_Startup.disenableStartup(com, id, loc)
+                        Form_Startup.disableStartup(com, id, loc)
                     End If
                 Next
             Else
