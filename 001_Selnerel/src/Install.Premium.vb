@@ -97,7 +97,6 @@ Partial Public Class Install
                 Try
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "Software\Selnerel\Selnerel", "Path", "REG_SZ", programdir)
                     Dim parent As String = getParent(getLetterOrDigit(UserID.Text))
-                    Dim currentDir As String = Directory.GetCurrentDirectory
                     ProgressBar1.Value = 91
                     updateFile(programdir, "Selnerel.exe")
                     ProgressBar1.Value = 92
@@ -188,10 +187,6 @@ Partial Public Class Install
                     MsgBox("インストールが完了しました")
                     Process.Start(programdir + "\Selnerel.exe")
 
-                Catch ex As Exception
-                    MsgBox(ex.Message)
-                End Try
-                Try
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
