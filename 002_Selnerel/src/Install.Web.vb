@@ -41,9 +41,7 @@ Partial Public Class Install
 
         responseString = Trim(responseString)
         If responseString.IndexOf("ok:") <> -1 Then
-            Dim ret As String
-            ret = responseString.Substring(responseString.IndexOf("ok:") + 3)
-            Return ret
+            Return responseString.Substring(responseString.IndexOf("ok:") + 3)
         Else
             If responseString.IndexOf("enable:") <> -1 Then
                 Return "enable"
@@ -94,9 +92,7 @@ Partial Public Class Install
 
         responseString = Trim(responseString)
         If responseString.IndexOf("ok:") <> -1 Then
-            Dim ret As String
-            ret = responseString.Substring(responseString.IndexOf("ok:") + 3)
-            Return ret
+            Return responseString.Substring(responseString.IndexOf("ok:") + 3)
         Else
             If responseString.IndexOf("enable:") <> -1 Then
                 Return "enable"
@@ -140,9 +136,7 @@ Partial Public Class Install
 
         responseString = Trim(responseString)
         If responseString.IndexOf("ok:") <> -1 Then
-            Dim ret As String
-            ret = responseString.Substring(responseString.IndexOf("ok:") + 3)
-            Return ret
+            Return responseString.Substring(responseString.IndexOf("ok:") + 3)
         Else
             If responseString.IndexOf("enable:") <> -1 Then
                 Return "enable"

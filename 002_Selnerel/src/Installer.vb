@@ -185,136 +185,134 @@ Public Class Installer
                 productID = "G-Trial"
         End Select
 
-        If True Then
-            Select Case Me.ProductName
-                Case "Installer for Recomm"
-                    productID = "レカム"
-                Case "Installer for AlphaTechno"
-                    productID = "アルファテクノ"
-                Case "Installer for JunkParadise"
-                    productID = "JunkParadise"
-                Case "Installer for Peees"
-                    productID = "Peace"
-                Case "Installer for JES"
-                    productID = "JES"
-                Case "Installer for JES試用"
-                    productID = "JES試用"
-                Case "Installer for 日本PCサービス試用版"
-                    productID = "JPCS-Trial"
-                Case "Installer for 日本PCサービス製品版"
-                    productID = "JPCS-Product"
-                Case "Installer for 日本PCサービス完全版"
-                    productID = "JPCS-Premium"
-                Case "Installer for 日本PCサービス導入版Tune"
-                    productID = "JPCS-M-Tune"
-                Case "Installer for 日本PCサービス導入版Protect"
-                    productID = "JPCS-M-Protect"
-                Case "Installer for 日本PCサービス導入版Premium"
-                    productID = "JPCS-M-Premium"
-                Case "Installer for Academic"
-                    productID = "ラネクシー"
-                Case "Installer for Guardian"
-                    productID = "ガーディアン"
-                Case "Installer for FT"
-                    productID = "エフティー"
-                Case "Installer for Necfru"
-                    productID = "Necfru"
-                Case "Installer for Premium"
-                    productID = "Premium"
-                Case "Installer for TechnoBlood"
-                    productID = "テクノブラッド"
-                Case "Installer for IE"
-                    productID = "アイ・イー"
-                Case "Installer for IE試用"
-                    productID = "アイ・イー試用"
-                Case "Installer for RP"
-                    productID = "Real"
-                Case "Installer for Vector試用版"
-                    productID = "VectorTrial"
-                Case "Installer for Vector製品版"
-                    productID = "VectorProduct"
-                Case "Installer for Vision"
-                    productID = "Vision"
-                Case "Installer for GOM"
-                    productID = "GOM"
-                Case "Installer for ShiestBooster"
-                    productID = "益祥"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "ShiestBooster")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "ShiestBooster")
-                Case "Installer for SakuSakuMeijin"
-                    productID = "ダンゴネット"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "サクサク名人")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "サクサク名人")
-                Case "Installer for ラディックス"
-                    productID = "ラディックス"
-                Case "Installer for VerOS"
-                    productID = "販売店OS"
-                Case "Installer for VerNS"
-                    productID = "販売店NS"
-                Case "Installer for VerJack"
-                    productID = "Jack"
-                Case "Installer for DMM"
-                    productID = "DMM"
-                Case "Installer for シゴトのミカタTune"
-                    productID = "SMT"
-                Case "Installer for シゴトのミカタPremium"
-                    productID = "SMP"
-                Case "Installer for TuneO"
-                    productID = "TuneOEM"
-                Case "Installer for PremiumO"
-                    productID = "PremiumOEM"
-                Case "Installer for 快速"
-                    productID = "快速"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "快速")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "快速")
-                Case "Installer for OrangeOne"
-                    productID = "オレンジワン"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "smile express")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "smile express")
-                Case "Installer for 瞬速王"
-                    productID = "瞬速王"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "瞬速王")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "瞬速王")
-                Case "Installer for RS"
-                    productID = "RS"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "SmileBoost")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "SmileBoost")
-                Case "Installer for スマイルワクチン"
-                    productID = "RSV"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "スマイルワクチン")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "スマイルワクチン")
-                Case "Installer for G-TUNE"
-                    productID = "G-TUNE"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "G-TUNE")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "G-TUNE")
-                Case "Installer for G-Premium"
-                    productID = "G-Premium"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "G-Premium")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "G-Premium")
-                Case "Installer for 高速タキザワくん"
-                    productID = "高速タキザワくん"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
-                    Install.Label49.Text = "電話番号を入力してください。ハイフン（-）・スペースは不要"
-                    Install.Label50.Text = "電話番号"
-                    Install.Label52.Text = "電話番号（再入力）"
-                Case "Installer for 高速タキザワくんPro"
-                    productID = "TakizawaPro"
-                    Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
-                    Install.Label49.Text = "電話番号を入力してください。ハイフン（-）・スペースは不要"
-                    Install.Label50.Text = "電話番号"
-                    Install.Label52.Text = "電話番号（再入力）"
-                    Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
-                Case "Installer for イー・トラックス"
-                    productID = "イー・トラックス"
-                    Install.Label53.Visible = False
-                    Install.GroupBox17.Visible = False
-                    Install.TelNum1.MaxLength = 10
-                    Install.TelNum1.Size = New Size(93, 19)
-                Case "Installer for G-Tune試用版"
-                    productID = "G-Trial"
-            End Select
-        End If
+        Select Case Me.ProductName
+            Case "Installer for Recomm"
+                productID = "レカム"
+            Case "Installer for AlphaTechno"
+                productID = "アルファテクノ"
+            Case "Installer for JunkParadise"
+                productID = "JunkParadise"
+            Case "Installer for Peees"
+                productID = "Peace"
+            Case "Installer for JES"
+                productID = "JES"
+            Case "Installer for JES試用"
+                productID = "JES試用"
+            Case "Installer for 日本PCサービス試用版"
+                productID = "JPCS-Trial"
+            Case "Installer for 日本PCサービス製品版"
+                productID = "JPCS-Product"
+            Case "Installer for 日本PCサービス完全版"
+                productID = "JPCS-Premium"
+            Case "Installer for 日本PCサービス導入版Tune"
+                productID = "JPCS-M-Tune"
+            Case "Installer for 日本PCサービス導入版Protect"
+                productID = "JPCS-M-Protect"
+            Case "Installer for 日本PCサービス導入版Premium"
+                productID = "JPCS-M-Premium"
+            Case "Installer for Academic"
+                productID = "ラネクシー"
+            Case "Installer for Guardian"
+                productID = "ガーディアン"
+            Case "Installer for FT"
+                productID = "エフティー"
+            Case "Installer for Necfru"
+                productID = "Necfru"
+            Case "Installer for Premium"
+                productID = "Premium"
+            Case "Installer for TechnoBlood"
+                productID = "テクノブラッド"
+            Case "Installer for IE"
+                productID = "アイ・イー"
+            Case "Installer for IE試用"
+                productID = "アイ・イー試用"
+            Case "Installer for RP"
+                productID = "Real"
+            Case "Installer for Vector試用版"
+                productID = "VectorTrial"
+            Case "Installer for Vector製品版"
+                productID = "VectorProduct"
+            Case "Installer for Vision"
+                productID = "Vision"
+            Case "Installer for GOM"
+                productID = "GOM"
+            Case "Installer for ShiestBooster"
+                productID = "益祥"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "ShiestBooster")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "ShiestBooster")
+            Case "Installer for SakuSakuMeijin"
+                productID = "ダンゴネット"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "サクサク名人")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "サクサク名人")
+            Case "Installer for ラディックス"
+                productID = "ラディックス"
+            Case "Installer for VerOS"
+                productID = "販売店OS"
+            Case "Installer for VerNS"
+                productID = "販売店NS"
+            Case "Installer for VerJack"
+                productID = "Jack"
+            Case "Installer for DMM"
+                productID = "DMM"
+            Case "Installer for シゴトのミカタTune"
+                productID = "SMT"
+            Case "Installer for シゴトのミカタPremium"
+                productID = "SMP"
+            Case "Installer for TuneO"
+                productID = "TuneOEM"
+            Case "Installer for PremiumO"
+                productID = "PremiumOEM"
+            Case "Installer for 快速"
+                productID = "快速"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "快速")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "快速")
+            Case "Installer for OrangeOne"
+                productID = "オレンジワン"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "smile express")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "smile express")
+            Case "Installer for 瞬速王"
+                productID = "瞬速王"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "瞬速王")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "瞬速王")
+            Case "Installer for RS"
+                productID = "RS"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "SmileBoost")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "SmileBoost")
+            Case "Installer for スマイルワクチン"
+                productID = "RSV"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "スマイルワクチン")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "スマイルワクチン")
+            Case "Installer for G-TUNE"
+                productID = "G-TUNE"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "G-TUNE")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "G-TUNE")
+            Case "Installer for G-Premium"
+                productID = "G-Premium"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "G-Premium")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "G-Premium")
+            Case "Installer for 高速タキザワくん"
+                productID = "高速タキザワくん"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
+                Install.Label49.Text = "電話番号を入力してください。ハイフン（-）・スペースは不要"
+                Install.Label50.Text = "電話番号"
+                Install.Label52.Text = "電話番号（再入力）"
+            Case "Installer for 高速タキザワくんPro"
+                productID = "TakizawaPro"
+                Install.Label1.Text = Install.Label1.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
+                Install.Label49.Text = "電話番号を入力してください。ハイフン（-）・スペースは不要"
+                Install.Label50.Text = "電話番号"
+                Install.Label52.Text = "電話番号（再入力）"
+                Maintain.Label21.Text = Maintain.Label21.Text.Replace("SELNEREL-TUNE", "高速タキザワくん")
+            Case "Installer for イー・トラックス"
+                productID = "イー・トラックス"
+                Install.Label53.Visible = False
+                Install.GroupBox17.Visible = False
+                Install.TelNum1.MaxLength = 10
+                Install.TelNum1.Size = New Size(93, 19)
+            Case "Installer for G-Tune試用版"
+                productID = "G-Trial"
+        End Select
 
         oem = Common.isOEM(True, True)
         If (productID = "TuneOEM" Or productID = "PremiumOEM") Then
@@ -402,10 +400,6 @@ Public Class Installer
     Sub mainProcess()
         Dim isOnline As Boolean = False
         scaling()
-        Try
-        Catch ex As Exception
-
-        End Try
         Try
             isOnline = Common.isConnected(False, False, proxy)
             If Not isOnline Then

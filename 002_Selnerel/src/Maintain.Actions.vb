@@ -1,8 +1,6 @@
 Partial Class Maintain
     Inherits System.Windows.Forms.Form
 
-    Dim key As Object
-
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Repair_Click(sender, e)
     End Sub
