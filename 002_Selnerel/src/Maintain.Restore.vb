@@ -420,17 +420,17 @@ Partial Public Class Maintain
     ''' (x86)\Uniblue.
     ''' </summary>
     Public Sub restoreDirectory(ByVal path As String, ByVal dir As String, ByVal target As String)
-        Dim pathIndex As String
+        Dim folderName As String
         Try
             ' Keeps the last segment with its leading backslash, so the backup tree mirrors the
             ' folder name. A path without any backslash makes Substring(-1) throw, which the Catch
             ' below swallows.
-            pathIndex = path.Substring(path.LastIndexOf("\"))
+            folderName = path.Substring(path.LastIndexOf("\"))
 
             ' Nothing moves unless the backup exists. Directory.Move throws if the destination
             ' already exists or lies on another volume, and that error is swallowed here too.
-            If (Directory.Exists(Installer.installPath & "\backup" & pathIndex & dir & target)) Then
-                Directory.Move(Installer.installPath & "\backup" & pathIndex & dir & target, path & dir & target)
+            If (Directory.Exists(Installer.installPath & "\backup" & folderName & dir & target)) Then
+                Directory.Move(Installer.installPath & "\backup" & folderName & dir & target, path & dir & target)
             End If
         Catch ex As Exception
 
@@ -493,19 +493,19 @@ Partial Public Class Maintain
     ''' </summary>
     Public Function checkEnable(ByVal path As String, ByVal key As String, Optional ByVal def As Boolean = False) As Boolean
 
-        Dim path64 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\" & path, key)
-        Dim path64w6432 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Wow6432Node\" & path, key)
+        Dim nativeValue As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\" & path, key)
+        Dim wowValue As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Wow6432Node\" & path, key)
         Dim rkey As String = ""
 
-        If path64 <> "N/F" Then
-            rkey = path64
-        ElseIf path64w6432 <> "N/F" Then
-            rkey = path64w6432
+        If nativeValue <> "N/F" Then
+            rkey = nativeValue
+        ElseIf wowValue <> "N/F" Then
+            rkey = wowValue
         End If
 
         ' The default applies only when neither view has the value. If either view has it, the
         ' stored content decides even when def is True.
-        If def And path64 = "N/F" And path64w6432 = "N/F" Then
+        If def And nativeValue = "N/F" And wowValue = "N/F" Then
             Return True
         End If
 
@@ -544,10 +544,10 @@ Partial Public Class Maintain
     ''' </summary>
     Public Function setInit(ByVal path As String, ByVal key As String) As Boolean
 
-        Dim path64 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\" & path, "init" & key)
-        Dim path64w6432 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Wow6432Node\" & path, "init" & key)
+        Dim nativeValue As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\" & path, "init" & key)
+        Dim wowValue As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Wow6432Node\" & path, "init" & key)
 
-        If path64 = "N/F" And path64w6432 = "N/F" Then
+        If nativeValue = "N/F" And wowValue = "N/F" Then
             ' No default is passed here, so a missing value gives False, except for iCheckReader,
             ' which gives True.
             If checkEnable(path, key) Then
@@ -562,7 +562,7 @@ Partial Public Class Maintain
         End If
 
         ' A "1" in either view counts, whichever view it came from.
-        If path64 = "1" Or path64w6432 = "1" Then
+        If nativeValue = "1" Or wowValue = "1" Then
             Return True
         Else
             Return False

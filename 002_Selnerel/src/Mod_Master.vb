@@ -101,11 +101,11 @@ Module Mod_Master
 							' A "*" in the key path expands into one row per subkey found under
 							' the part before the "*".
 							If common_data(3).IndexOf("*") <> -1 Then
-								Dim cleanUser() As String = Registry.GetSubKeyNames(common_data(2), common_data(3).Replace("*", ""))
+								Dim subKeys() As String = Registry.GetSubKeyNames(common_data(2), common_data(3).Replace("*", ""))
 
-								For j As Integer = 0 To cleanUser.Length - 1
-									Dim cleanUser2 As String = common_data(3).Replace("*", cleanUser(j))
-									master &= common_line.Replace(common_data(3), cleanUser2) & vbCrLf
+								For j As Integer = 0 To subKeys.Length - 1
+									Dim keyPath As String = common_data(3).Replace("*", subKeys(j))
+									master &= common_line.Replace(common_data(3), keyPath) & vbCrLf
 								Next
 
 							Else
@@ -184,8 +184,6 @@ Module Mod_Master
 									Case "*001"
 										dataArr(j) = Installer.info.MemorySize
 									Case "*002"
-										Dim tmpValue As Integer = 1024
-
 										If Installer.info.MemorySize <= 256 Then
 											dataArr(j) = "65536"
 										ElseIf Installer.info.MemorySize > 512 Then
@@ -237,8 +235,8 @@ Module Mod_Master
 			If isExist = False Or backupBroken = True Then
 				saveFile(Installer.installPath, "backup", EncryptString(masterbackup, "backup"))
 				Try
-					Dim backupBox As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\WindowsUpdate"
-					IO.File.Copy(Installer.installPath & "\backup", backupBox & "\backup")
+					Dim backupDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\WindowsUpdate"
+					IO.File.Copy(Installer.installPath & "\backup", backupDir & "\backup")
 				Catch ex As Exception
 
 				End Try
