@@ -220,7 +220,7 @@ Partial Public Class Install
         Return ret
     End Function
 
-    Private Sub ParentBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboParentName.SelectedIndexChanged
+    Private Sub ComboParentName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboParentName.SelectedIndexChanged
         ComboParentID.SelectedIndex = ComboParentName.SelectedIndex
     End Sub
 End Class
