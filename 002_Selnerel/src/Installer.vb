@@ -1162,10 +1162,10 @@ Public Class Installer
                     accLnk.WorkingDirectory = installPath
                     accLnk.Save()
 
-                    Dim deskPath2 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\ミライサポート"
+                    Dim programsDir As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\ミライサポート"
 
-                    If Not IO.Directory.Exists(deskPath2) Then IO.Directory.CreateDirectory(deskPath2)
-                    accLnk = objWsSh.CreateShortcut(deskPath2 + "\おまかせ！総合メンテナンス.lnk")
+                    If Not IO.Directory.Exists(programsDir) Then IO.Directory.CreateDirectory(programsDir)
+                    accLnk = objWsSh.CreateShortcut(programsDir + "\おまかせ！総合メンテナンス.lnk")
                     accLnk.TargetPath = installPath + "\Selnerel.exe"
                     accLnk.IconLocation = installPath & "\PCPre.ico"
                     accLnk.WorkingDirectory = installPath
@@ -1183,10 +1183,10 @@ Public Class Installer
                     accLnk.WorkingDirectory = installPath
                     accLnk.Save()
 
-                    Dim deskPath2 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\ネクフル"
+                    Dim programsDir As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\ネクフル"
 
-                    If Not IO.Directory.Exists(deskPath2) Then IO.Directory.CreateDirectory(deskPath2)
-                    accLnk = objWsSh.CreateShortcut(deskPath2 + "\ネクフルチューン.lnk")
+                    If Not IO.Directory.Exists(programsDir) Then IO.Directory.CreateDirectory(programsDir)
+                    accLnk = objWsSh.CreateShortcut(programsDir + "\ネクフルチューン.lnk")
                     accLnk.TargetPath = installPath + "\Selnerel.exe"
                     accLnk.IconLocation = installPath & "\nf.ico"
                     accLnk.WorkingDirectory = installPath
@@ -1202,10 +1202,10 @@ Public Class Installer
                     accLnk.WorkingDirectory = installPath
                     accLnk.Save()
 
-                    Dim deskPath2 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\Selnerel"
+                    Dim programsDir As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Programs") & "\Selnerel"
 
-                    If Not IO.Directory.Exists(deskPath2) Then IO.Directory.CreateDirectory(deskPath2)
-                    accLnk = objWsSh.CreateShortcut(deskPath2 + "\Selnerel.lnk")
+                    If Not IO.Directory.Exists(programsDir) Then IO.Directory.CreateDirectory(programsDir)
+                    accLnk = objWsSh.CreateShortcut(programsDir + "\Selnerel.lnk")
                     accLnk.TargetPath = installPath + "\Selnerel.exe"
                     accLnk.WorkingDirectory = installPath
                     accLnk.Save()
@@ -1215,8 +1215,8 @@ Public Class Installer
                     Registry.WriteKey("HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\Selnerel", "Publisher", "REG_SZ", "Selnerel Inc")
                 End If
 
-                Dim deskPath3 As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Startup")
-                Dim startupShortcut = objWsSh.CreateShortcut(deskPath3 + "\Tachikaze.lnk")
+                Dim startupDir As String = Registry.ReadKey("HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders", "Common Startup")
+                Dim startupShortcut = objWsSh.CreateShortcut(startupDir + "\Tachikaze.lnk")
                 startupShortcut.TargetPath = installPath + "\Tachikaze.exe"
                 startupShortcut.WorkingDirectory = installPath
                 startupShortcut.Save()
