@@ -19,46 +19,46 @@ Partial Public Class Install
         Catch ex As Exception
 
         End Try
-        Dim proc1 As New Process()
-        proc1.StartInfo.FileName = "c:\Windows\System32\schtasks.exe"
-        proc1.StartInfo.UseShellExecute = False
-        proc1.StartInfo.RedirectStandardOutput = True
-        proc1.StartInfo.RedirectStandardInput = False
-        proc1.StartInfo.CreateNoWindow = True
-        proc1.StartInfo.Arguments = " /query /tn Tachikaze /nh"
-        proc1.Start()
+        Dim queryTask As New Process()
+        queryTask.StartInfo.FileName = "c:\Windows\System32\schtasks.exe"
+        queryTask.StartInfo.UseShellExecute = False
+        queryTask.StartInfo.RedirectStandardOutput = True
+        queryTask.StartInfo.RedirectStandardInput = False
+        queryTask.StartInfo.CreateNoWindow = True
+        queryTask.StartInfo.Arguments = " /query /tn Tachikaze /nh"
+        queryTask.Start()
 
-        Dim queryOutput = proc1.StandardOutput.ReadToEnd()
-        proc1.WaitForExit()
-        proc1.Close()
+        Dim queryOutput = queryTask.StandardOutput.ReadToEnd()
+        queryTask.WaitForExit()
+        queryTask.Close()
 
         If queryOutput.IndexOf("Tachikaze") < 0 Then
-            Dim proc2 As New Process()
-            proc2.StartInfo.FileName = "c:\Windows\System32\schtasks.exe"
-            proc2.StartInfo.UseShellExecute = False
-            proc2.StartInfo.RedirectStandardOutput = True
-            proc2.StartInfo.RedirectStandardInput = False
-            proc2.StartInfo.CreateNoWindow = True
-            proc2.StartInfo.Arguments = " /create /sc ONLOGON /tn Tachikaze /tr """ + GetShortPath(Path.Text) + "\Tachikaze.exe"" /rl highest"
-            proc2.Start()
+            Dim createTask As New Process()
+            createTask.StartInfo.FileName = "c:\Windows\System32\schtasks.exe"
+            createTask.StartInfo.UseShellExecute = False
+            createTask.StartInfo.RedirectStandardOutput = True
+            createTask.StartInfo.RedirectStandardInput = False
+            createTask.StartInfo.CreateNoWindow = True
+            createTask.StartInfo.Arguments = " /create /sc ONLOGON /tn Tachikaze /tr """ + GetShortPath(Path.Text) + "\Tachikaze.exe"" /rl highest"
+            createTask.Start()
 
-            proc2.WaitForExit()
-            proc2.Close()
+            createTask.WaitForExit()
+            createTask.Close()
         End If
     End Sub
     Public Sub addDAO()
-        Dim proc3 As New Process()
-        proc3.StartInfo.FileName = "c:\Windows\System32\regsvr32.exe"
-        proc3.StartInfo.UseShellExecute = False
-        proc3.StartInfo.RedirectStandardOutput = True
-        proc3.StartInfo.RedirectStandardInput = False
-        proc3.StartInfo.CreateNoWindow = True
-        proc3.StartInfo.Arguments = GetShortPath("C:\Program Files\Common Files\Microsoft Shared\DAO\DAO360.DLL")
-        proc3.Start()
+        Dim regsvr32 As New Process()
+        regsvr32.StartInfo.FileName = "c:\Windows\System32\regsvr32.exe"
+        regsvr32.StartInfo.UseShellExecute = False
+        regsvr32.StartInfo.RedirectStandardOutput = True
+        regsvr32.StartInfo.RedirectStandardInput = False
+        regsvr32.StartInfo.CreateNoWindow = True
+        regsvr32.StartInfo.Arguments = GetShortPath("C:\Program Files\Common Files\Microsoft Shared\DAO\DAO360.DLL")
+        regsvr32.Start()
 
-        Dim regOutput = proc3.StandardOutput.ReadToEnd()
-        proc3.WaitForExit()
-        proc3.Close()
+        regsvr32.StandardOutput.ReadToEnd()
+        regsvr32.WaitForExit()
+        regsvr32.Close()
     End Sub
 
     Public Shared Function GetShortPath(ByVal longPath As String) As String
