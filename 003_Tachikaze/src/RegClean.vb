@@ -156,7 +156,6 @@ Module RegClean
 
                     Dim keyHead As String = keypath.Substring(keypath.LastIndexOf("\"c) + 1)
                     data = replacePath(data)
-                    Dim pathHead As String = path.Substring(path.LastIndexOf("\"c) + 1)
 
                     If keyHead = "LocalPackage" Then
                         If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
@@ -197,7 +196,6 @@ Module RegClean
                     Dim data As String
                     data = keypath.Substring(keypath.LastIndexOf("MUICache") + 9)
                     data = data.Replace("@", "")
-                    Dim keyHead As String = keypath.Substring(keypath.LastIndexOf("\"c) + 1)
                     data = replacePath(data)
                     If data.IndexOf(",") > 1 Then
                         data = data.Substring(0, data.LastIndexOf(","))
@@ -227,7 +225,6 @@ Module RegClean
                 For count As Integer = 0 To key.Length - 1
                     Dim tmpKey As String = key(count)
                     Dim tmpValue As String = Registry.ReadKey(area, path, tmpKey)
-                    Dim keypath As String = area + "\" + path + "\" + tmpKey
                     Dim data As String = tmpValue.Replace(";", " ")
                     data = replacePath(data)
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
@@ -250,7 +247,6 @@ Module RegClean
                 For count As Integer = 0 To key.Length - 1
                     Dim tmpKey As String = key(count)
                     Dim tmpValue As String = Registry.ReadKey(area, path, tmpKey)
-                    Dim keypath As String = area + "\" + path + "\" + tmpKey
                     Dim data As String = tmpValue.Substring(0, tmpValue.IndexOf(":"c, 2))
                     data = replacePath(data)
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
@@ -285,7 +281,6 @@ Module RegClean
                 For count As Integer = 0 To key.Length - 1
                     Dim tmpKey As String = key(count)
                     Dim tmpValue As String = Registry.ReadKey(area, path, tmpKey)
-                    Dim keypath As String = area + "\" + path
                     Dim data As String = tmpKey
                     data = replacePath(data)
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
@@ -317,8 +312,6 @@ Module RegClean
     Public Sub GetDeepEmpty(ByVal type As String, ByVal area As String, ByVal path As String)
         Try
             Dim tmpValue As String = Registry.ReadKey(area, path, "")
-            Dim keypath As String = area + "\" + path + "\"
-            Dim data As String = ""
             If tmpValue = "N/V" Then
                 Dim t As String = Registry.ReadType(area, path, "")
                 If t <> "REG_BINARY" And file.indexof(area + "###" + path) = -1 Then
@@ -344,7 +337,6 @@ Module RegClean
     End Sub
 
     Public Function replacePath(ByVal p As String) As String
-        Dim outstring As String = p
         If p.IndexOf("%") >= 0 And p.IndexOf("%") <> p.LastIndexOf("%") Then
             p = Environment.ExpandEnvironmentVariables(p)
         End If
