@@ -10,7 +10,7 @@ Module RegClean
 
             GetDeepShareDLL("I", "HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\SharedDlls")
 
-            GetDeepPathJ("J", "HKEY_CURRENT_USER", "Software\Microsoft\Windows\ShellNoRoam\MUICache")
+            GetDeepMUICache("J", "HKEY_CURRENT_USER", "Software\Microsoft\Windows\ShellNoRoam\MUICache")
 
             GetDeepPath("K", "HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall")
 
@@ -18,7 +18,7 @@ Module RegClean
 
             GetDeepPath("P", "HKEY_CURRENT_USER", "Software\Microsoft\Windows\CurrentVersion")
 
-            GetDeepPathQ("Q", "HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Installer\UserData\S-1-5-18\Patches")
+            GetDeepPatch("Q", "HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Installer\UserData\S-1-5-18\Patches")
 
             GetDeepPath("R", "HKEY_LOCAL_MACHINE", "Software\Microsoft\Windows\CurrentVersion\Run")
 
@@ -144,7 +144,7 @@ Module RegClean
         Catch ex As Exception
         End Try
     End Sub
-    Public Sub GetDeepPathQ(ByVal type As String, ByVal area As String, ByVal path As String)
+    Public Sub GetDeepPatch(ByVal type As String, ByVal area As String, ByVal path As String)
         Try
             Dim key() As String = Registry.GetSubValueNames(area, path)
             If TypeOf key Is String() Then
@@ -179,13 +179,13 @@ Module RegClean
                     Else
                         subPath = path + "\" + tmpSubArea
                     End If
-                    GetDeepPathQ(type, area, subPath)
+                    GetDeepPatch(type, area, subPath)
                 Next
             End If
         Catch ex As Exception
         End Try
     End Sub
-    Public Sub GetDeepPathJ(ByVal type As String, ByVal area As String, ByVal path As String)
+    Public Sub GetDeepMUICache(ByVal type As String, ByVal area As String, ByVal path As String)
         Try
             Dim key() As String = Registry.GetSubValueNames(area, path)
             If TypeOf key Is String() Then
