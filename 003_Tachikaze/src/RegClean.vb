@@ -1,5 +1,5 @@
 Module RegClean
-    Dim file As Object = ""
+    Dim file As String = ""
     Public Sub clean()
         Try
             GetDeepPath("B", "HKEY_LOCAL_MACHINE", "SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths")
