@@ -96,7 +96,7 @@ Public Class TachikazeTests
     Public Sub WarningUninstallDeletesTheProgram()
         Dim program As String = Dir & "/bad.exe"
         File.WriteAllText(program, "")
-        Using d As New Dialogs(), warning As New Tachikaze.Form4()
+        Using d As New Dialogs(), warning As New Tachikaze.WarningForm()
             warning.PathName.Text = program
             warning.Show()
             Raise(warning, "Label4_Click", warning.Label4, EventArgs.Empty)
@@ -107,7 +107,7 @@ Public Class TachikazeTests
 
     <Fact>
     Public Sub WarningCloseRestartsProtectTimerAndDragMovesIt()
-        Using d As New Dialogs(), warning As New Tachikaze.Form4()
+        Using d As New Dialogs(), warning As New Tachikaze.WarningForm()
             warning.Show()
             warning.Location = New Point(100, 100)
             Raise(warning, "Button1_MouseDown", warning.PanelTitle, New MouseEventArgs(MouseButtons.Left, 1, 20, 20, 0))

@@ -6,7 +6,7 @@ Imports System.IO
 ''' Warning dialog for a browser that reached a malware distribution site; the title bar drags the
 ''' window.
 ''' </summary>
-Public Class Form4
+Public Class WarningForm
 
     '---------------------------------------------------------
     ' 変数定義

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form4
+Partial Class WarningForm
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -22,7 +22,7 @@ Partial Class Form4
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form4))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WarningForm))
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label1 = New System.Windows.Forms.Label
         Me.Panel6 = New System.Windows.Forms.Panel
@@ -216,7 +216,7 @@ Partial Class Form4
         Me.PanelTitle.Size = New System.Drawing.Size(488, 50)
         Me.PanelTitle.TabIndex = 153
         '
-        'Form4
+        'WarningForm
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
@@ -230,7 +230,7 @@ Partial Class Form4
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "Form4"
+        Me.Name = "WarningForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.TopMost = True
         Me.Panel1.ResumeLayout(False)
