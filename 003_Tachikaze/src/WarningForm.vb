@@ -18,7 +18,7 @@ Public Class WarningForm
 
     Public Sub New()
         InitializeComponent()
-        AddHandler PanelTitle.MouseDown, AddressOf Button1_MouseDown
+        AddHandler PanelTitle.MouseDown, AddressOf PanelTitle_MouseDown
     End Sub
 
     '----------------------------------------------------
@@ -26,7 +26,7 @@ Public Class WarningForm
     '----------------------------------------------------
 
     '==== 左クリックされたとき
-    Private Sub Button1_MouseDown(ByVal sender As Object, _
+    Private Sub PanelTitle_MouseDown(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then
             IsDragging = True
@@ -35,7 +35,7 @@ Public Class WarningForm
     End Sub
 
     '==== クリック状態が解除されたとき
-    Private Sub Button1_MouseUp(ByVal sender As Object, _
+    Private Sub PanelTitle_MouseUp(ByVal sender As Object, _
                                 ByVal e As System.Windows.Forms.MouseEventArgs) _
                                 Handles PanelTitle.MouseUp
         '左クリックであるかを調べる
@@ -45,7 +45,7 @@ Public Class WarningForm
     End Sub
 
     '==== 移動中
-    Private Sub Button1_MouseMove(ByVal sender As Object, _
+    Private Sub PanelTitle_MouseMove(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.MouseEventArgs) _
                                   Handles PanelTitle.MouseMove
         If IsDragging Then
