@@ -87,12 +87,8 @@ Public Class WarningForm
     Public Sub stopProcess(ByVal p As String)
 
 
-        Dim msg As String = ""
-
         ' 現在実行中すべてのプロセスを取得します
         Dim processList As Process() = Process.GetProcesses()
-
-        Dim folder1 As String = Environment.GetFolderPath(Environment.SpecialFolder.System).ToLower()
 
         Dim _processFile As String
 
