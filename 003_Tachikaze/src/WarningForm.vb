@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-Imports System.Security.Permissions
 Imports System.Windows.Forms
 Imports System.IO
 ''' <summary>
