@@ -38,50 +38,50 @@ Module RegClean
     Public Sub delete()
         clean()
         Try
-            Dim s() As String = Split(file, vbNewLine)
-            For Each s1 As String In s
+            Dim lines() As String = Split(file, vbNewLine)
+            For Each line As String In lines
                 Try
-                    Dim s2() As String = Split(s1, "###")
-                    Dim t As Integer = 0
-                    Dim a, b, c, d, e As String
-                    a = ""
-                    b = ""
-                    c = ""
-                    d = ""
-                    e = ""
+                    Dim fields() As String = Split(line, "###")
+                    Dim backupAt As Integer = 0
+                    Dim kind, valueType, area, path, name As String
+                    kind = ""
+                    valueType = ""
+                    area = ""
+                    path = ""
+                    name = ""
                     Try
-                        a = s2(0)
+                        kind = fields(0)
                     Catch ex As Exception
                     End Try
                     Try
-                        b = s2(1)
+                        valueType = fields(1)
                     Catch ex As Exception
                     End Try
                     Try
-                        c = s2(2)
+                        area = fields(2)
                     Catch ex As Exception
                     End Try
                     Try
-                        d = s2(3)
+                        path = fields(3)
                     Catch ex As Exception
                     End Try
                     Try
-                        e = s2(4)
+                        name = fields(4)
                     Catch ex As Exception
                     End Try
                     Try
-                        t = d.IndexOf("JdlNetStorage\Config\Backup")
+                        backupAt = path.IndexOf("JdlNetStorage\Config\Backup")
                     Catch ex As Exception
                     End Try
-                    If t = -1 And c <> "" And d <> "" And e <> "" Then
+                    If backupAt = -1 And area <> "" And path <> "" And name <> "" Then
 
                         Try
-                            Registry.DeleteKey(c, d, e)
+                            Registry.DeleteKey(area, path, name)
                         Catch
 
                         End Try
                         Try
-                            Registry.DeleteValue(c, d, e)
+                            Registry.DeleteValue(area, path, name)
                         Catch
 
                         End Try
