@@ -115,7 +115,7 @@ Module RegClean
                         Else
                             Dim t As String = Registry.ReadType(area, path, tmpKey)
 
-                            If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey) = -1 Then
+                            If t <> "REG_BINARY" And file.IndexOf(area + "###" + path + "###" + tmpKey) = -1 Then
 
                                 If tmpValue.IndexOf("Dell DataSafe Local Backup") = -1 And tmpValue.IndexOf("Mamew") = -1 And tmpValue.IndexOf("Yayoi") = -1 And tmpValue.IndexOf("FileVisor") = -1 And tmpValue.IndexOf("CASIO") = -1 Then
 
@@ -162,7 +162,7 @@ Module RegClean
                         Else
                             Dim t As String = Registry.ReadType(area, path, tmpKey)
 
-                            If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey) = -1 Then
+                            If t <> "REG_BINARY" And file.IndexOf(area + "###" + path + "###" + tmpKey) = -1 Then
                                 file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                             End If
                         End If
@@ -207,7 +207,7 @@ Module RegClean
                     Else
                         Dim t As String = Registry.ReadType(area, path, tmpKey)
                         tmpValue = tmpValue.Replace(vbNewLine, "$$$")
-                        If file.indexof(area + "###" + path + "###" + tmpKey) = -1 Then
+                        If file.IndexOf(area + "###" + path + "###" + tmpKey) = -1 Then
                             file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                         End If
 
@@ -230,7 +230,7 @@ Module RegClean
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else
                         Dim t As String = Registry.ReadType(area, path, tmpKey)
-                        If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey) = -1 Then
+                        If t <> "REG_BINARY" And file.IndexOf(area + "###" + path + "###" + tmpKey) = -1 Then
                             file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                         End If
                     End If
@@ -252,7 +252,7 @@ Module RegClean
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else
                         Dim t As String = Registry.ReadType(area, path, tmpKey)
-                        If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey + "###") = -1 Then
+                        If t <> "REG_BINARY" And file.IndexOf(area + "###" + path + "###" + tmpKey + "###") = -1 Then
                             file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                         End If
                     End If
@@ -286,7 +286,7 @@ Module RegClean
                     If IO.File.Exists(data) Or IO.Directory.Exists(data) Then
                     Else
                         Dim t As String = Registry.ReadType(area, path, tmpKey)
-                        If t <> "REG_BINARY" And file.indexof(area + "###" + path + "###" + tmpKey) = -1 Then
+                        If t <> "REG_BINARY" And file.IndexOf(area + "###" + path + "###" + tmpKey) = -1 Then
                             file = file + type + "###" + t + "###" + area + "###" + path + "###" + tmpKey + "###" + tmpValue + vbNewLine
                         End If
                     End If
@@ -314,7 +314,7 @@ Module RegClean
             Dim tmpValue As String = Registry.ReadKey(area, path, "")
             If tmpValue = "N/V" Then
                 Dim t As String = Registry.ReadType(area, path, "")
-                If t <> "REG_BINARY" And file.indexof(area + "###" + path) = -1 Then
+                If t <> "REG_BINARY" And file.IndexOf(area + "###" + path) = -1 Then
                     ' The key's parent and its name, so that delete removes the key itself.
                     file = file + type + "###" + t + "###" + area + "###" + path.Substring(0, path.LastIndexOf("\")) + "###" + path.Substring(path.LastIndexOf("\") + 1) + "###" + tmpValue + vbNewLine
                 End If
