@@ -62,29 +62,29 @@ Public Class Form_Startup
                 If windowsFolder <> "" And path2.ToLower.IndexOf(windowsFolder) >= 0 Then Continue For
 
                 'Row作成
-                Dim column As New DataGridViewRow
-                column.CreateCells(StartUpList)
-                column.Cells(0).Value = CBool(itemList(3))
+                Dim row As New DataGridViewRow
+                row.CreateCells(StartUpList)
+                row.Cells(0).Value = CBool(itemList(3))
 
                 Dim versionInfo As System.Diagnostics.FileVersionInfo = _
                     System.Diagnostics.FileVersionInfo. _
                     GetVersionInfo(path2)
-                column.Cells(3).Value = name
+                row.Cells(3).Value = name
                 ' The file description takes priority over the Run value name or shortcut path.
                 If versionInfo.FileDescription <> "" Then
-                    column.Cells(3).Value = versionInfo.FileDescription
+                    row.Cells(3).Value = versionInfo.FileDescription
                 End If
                 ' Entries whose description or name is exactly "system" are hidden.
-                If column.Cells(3).Value = "system" Then
+                If row.Cells(3).Value = "system" Then
                     Continue For
                 End If
 
-                column.Cells(6).Value = path2
-                column.Cells(7).Value = versionInfo.CompanyName
-                column.Cells(8).Value = flag
-                column.Cells(9).Value = name
-                column.Cells(10).Value = itemList(2)
-                column.Cells(11).Value = itemList(3)
+                row.Cells(6).Value = path2
+                row.Cells(7).Value = versionInfo.CompanyName
+                row.Cells(8).Value = flag
+                row.Cells(9).Value = name
+                row.Cells(10).Value = itemList(2)
+                row.Cells(11).Value = itemList(3)
 
                 Dim enableFlag As Boolean = False
                 ' Matches recommendation lines "name,有効|other,effect,info" against the full
@@ -94,37 +94,37 @@ Public Class Form_Startup
                     If startupConf(i) <> "" Then
                         'カンマでスプリットし
                         Dim dataList() As String = Split(startupConf(i), ",")
-                        If (column.Cells(3).Value = dataList(0)) Then
+                        If (row.Cells(3).Value = dataList(0)) Then
                             'データがリストに存在するならデータの値を格納する
                             If (dataList(1) = "有効") Then
-                                column.Cells(1).Value = True
+                                row.Cells(1).Value = True
                             Else
-                                column.Cells(1).Value = False
+                                row.Cells(1).Value = False
                             End If
-                            column.Cells(4).Value = dataList(2)
-                            column.Cells(5).Value = dataList(3)
+                            row.Cells(4).Value = dataList(2)
+                            row.Cells(5).Value = dataList(3)
                             enableFlag = True
                         End If
                     End If
                     If enableFlag = False Then
-                        column.Cells(1).Value = True
+                        row.Cells(1).Value = True
                     End If
-                    column.Cells(1).ReadOnly = True
+                    row.Cells(1).ReadOnly = True
                 Next
 
                 Try
                     ' Shortens the display text to its last path segment, keeping the backslash.
                     ' For example, "C:\x\Startup\App.lnk" becomes "\App.lnk". Column 8 through 11
                     ' still hold the original values used when applying.
-                    Dim singlePos As Object = column.Cells(3).Value.LastIndexOf("\"c)
+                    Dim singlePos As Object = row.Cells(3).Value.LastIndexOf("\"c)
                     If singlePos > 0 Then
-                        column.Cells(3).Value = column.Cells(3).Value.Substring(singlePos)
+                        row.Cells(3).Value = row.Cells(3).Value.Substring(singlePos)
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
 
-                StartUpList.Rows.Add(column)
+                StartUpList.Rows.Add(row)
             Catch ex As Exception
             End Try
         Next
